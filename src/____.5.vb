@@ -1,0 +1,6 @@
+''' <summary>
+''' 预留孔洞
+''' </summary>
+Public Class 预留孔洞
+
+End Class
