@@ -11,7 +11,7 @@ Public Class DeckData
     Public Z0 As Double
     Public Angle As Double
     Public BoxNum As Short
-    Public BottomDx
+    Public BottomDx As Double
     Public BottomDy As Double
     Public BottomH As Double '底板点到最低点的距离
     Public LTopDX() As Double

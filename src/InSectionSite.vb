@@ -25,14 +25,20 @@ Public Class InSectionSite
         If Site.Count = 0 Then Exit Sub
         If Site.FileIndex Is Nothing Then Exit Sub
         If Site.FileIndex.Length = 0 Then Exit Sub
-        ReDim Datas(Site.Count - 1)
+        ReDim Datas(Site.Count - 1), DeckDatas(Site.Count - 1), WebDatas(Site.Count - 1)
         Dim i As Integer
         For i = 0 To UBound(DeckDatas)
+            Datas(i) = New OutSectionData With {.X0 = Site.Xi(i)}
             DeckDatas(i) = New DeckData(ItemPath, BeamIndex, Site.FileIndex(i))
             DeckDatas(i).Input()
             DeckDatas(i).X0 = Site.Xi(i)
             DeckDatas(i).Z0 = Site.CenterZ(i)
             DeckDatas(i).Angle = Site.Angle(i)
+            WebDatas(i) = New WebData(ItemPath, BeamIndex, Site.FileIndex(i))
+            WebDatas(i).Input()
+            WebDatas(i).X0 = Site.Xi(i)
+            WebDatas(i).Z0 = Site.CenterZ(i)
+            WebDatas(i).Angle = Site.Angle(i)
             ' Stored positions are clamped to the bridge length 0 to SumL.
             If Datas(i).X0 < 0 Then Datas(i).X0 = 0
             If Datas(i).X0 > Size.SumL Then Datas(i).X0 = Size.SumL

@@ -414,7 +414,7 @@ Public Class OutSectionData
         Next
         Maths.Array.RejectSame(ratioArray, 0.001)
 
-        For i = 0 To aIndex - 1
+        For i = 0 To UBound(ratioArray)
             TopWidth1 = ratioArray(i) * topXiA(UBound(topXiA))
             Midi1 = GetMidTopi(TopiA, topXiA, TopWidth1)
             TopWidth2 = ratioArray(i) * topXiB(UBound(topXiB))

@@ -84,9 +84,9 @@ Public Class SecProperty
         For I = 0 To UBound(Tzs)
             DisY(I) = Y0 - Tzs(I).CentroidY0
             DisX(I) = X0 - Tzs(I).CentroidX0
-            Z = Z + ComS(I) * DisY(I) ^ 2
-            Y = Y + ComS(I) * DisX(I) ^ 2
-            Jx = Jx + ComS(I) * DisX(I) * DisY(I)
+            Z = Z + ZX(I) + ComS(I) * DisY(I) ^ 2
+            Y = Y + YI(I) + ComS(I) * DisX(I) ^ 2
+            Jx = Jx + JxI(I) + ComS(I) * DisX(I) * DisY(I)
 
         Next
         ' The trapezoid array is cloned, so later changes to the caller's array slots do not reach

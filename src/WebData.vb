@@ -1,6 +1,6 @@
 ''' <summary>
-''' Web heights, centre distances and transitions of a box section, read from its inner section
-''' file.
+''' Web heights, centre distances and transitions of a box section, read from its own web file
+''' beside the inner section file.
 ''' </summary>
 Public Class WebData
     Public BoxNum As Short
@@ -27,7 +27,7 @@ Public Class WebData
     Public ReadOnly Property FileName() As String
         Get
             ' ItemPath must end with a path separator.
-            FileName = ItemPath & "共用\梁\" & BeamIndex & "_截面\" & SecID & "_inb.sec"
+            FileName = ItemPath & "共用\梁\" & BeamIndex & "_截面\" & SecID & "_web.sec"
         End Get
     End Property
     Public Sub Input()

@@ -78,6 +78,7 @@ Public Class 箱梁内腔
         DataGridView1.AllowUserToResizeColumns = False
         '定位到 [模型] 所在的目录
         GetFileDir()
+        getInSecFile(False)
 
     End Sub
     
@@ -139,7 +140,7 @@ Public Class 箱梁内腔
     ''' </summary>
     Public Sub getInSecFile(ByVal ShowFirst As Boolean)
         Dim Str As String
-        Str = ItemPath & "共用\梁\截面\*_inb.sec"
+        Str = ItemPath & "共用\梁\" & FileDir & "_截面\*_inb.sec"
         ComboInFile.Items.Clear()
         FormDll.Controls.FilesToComboBox(Str, ComboInFile, ShowFirst, 8)
     End Sub

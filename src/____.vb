@@ -111,7 +111,7 @@ Public Class ForOutLine
             pLine.Pt(1).Pt(0) = OutSec.RightWidth
             pLine.Pt(1).Pt(1) = pLine.Pt(0).Pt(1) - OutSec.RightsideDy
             pLine.Pt(2).Pt(0) = OutSec.RightWidth
-            pLine.Pt(2).Pt(1) = TopPLine.Pt(0).Pt(1) - OutSec.RightH1
+            pLine.Pt(2).Pt(1) = TopPLine.GetMidYFromX(pLine.Pt(2).Pt(0)) - OutSec.RightH1
         ElseIf OutSec.RightsideDx < 0 Then
             pLine.PtNum = 4
             pLine.NewPoint(pLine.PtNum)
@@ -338,10 +338,10 @@ Public Class ForOutLine
     End Function
     Public Shared Function GetRightArmLowPts(ByVal OutSec As OutSectionData, _
            ByVal RightTopR As Double) As CornerPt
-        Dim BigArm As PLine = GetLeftArmLowPLine(OutSec)
-        Dim HoleRadius As Double = OutSec.LeftHalfHoleDiameter
+        Dim BigArm As PLine = GetRightArmLowPLine(OutSec)
+        Dim HoleRadius As Double = OutSec.RightHalfHoleDiameter
         Dim LeftArmCenterPt(2) As Double
-        LeftArmCenterPt = GetLeftArmLowArcCenter(OutSec)
+        LeftArmCenterPt = GetRightArmLowArcCenter(OutSec)
         Dim BigArm4 As Double()
         BigArm4 = BigArm.GetMidPointFromX(LeftArmCenterPt(0) - HoleRadius / 2)
         Dim BigArm41 As Double()

@@ -181,7 +181,7 @@ Public Class 箱梁横断面
 
     End Sub
 
-    Private Sub ButtonSaveOutFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonSaveOutFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSaveOutFile.Click
         Call Save()
 
     End Sub
@@ -265,7 +265,7 @@ Public Class 箱梁横断面
 
     End Sub
 
-    Private Sub ComboOutFile_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboOutFile_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboOutFile.SelectedIndexChanged
         Dim lRow As Integer
         For lRow = 0 To 20   '初始化为空
             DataGridView4.Rows(lRow).Cells(1).Value = ""
@@ -284,12 +284,17 @@ Public Class 箱梁横断面
         OutSection.Input()
 
 
-        showOutSecData()
+        showOutSecData(OutSection)
     End Sub
 
-    Private Sub showOutSecData()
+    Private Sub OutFileLookUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutFileLookUp.Click
+        ' Lists the chosen folder's saved outer sections, the files Save writes, without "_oub.sec".
+        ComboOutFile.Items.Clear()
+        FormDll.Controls.FilesToComboBox(ItemPath & "共用\梁\" & FileDir & "_截面\*_oub.sec", ComboOutFile, False, 8)
+    End Sub
+
+    Private Sub showOutSecData(ByVal OutSection As OutSectionData)
         Dim I As Integer, S As String, X As String
-        Dim OutSection As OutSectionData
         Dim thisRow As DataGridViewRow
         S = ""
         X = ""
@@ -329,7 +334,6 @@ Public Class 箱梁横断面
 
         DataGridView4.Columns(0).ReadOnly = True
 
-        OutSection = New OutSectionData(ItemPath, FileDir, OutSecID)
         With OutSection
             DataGridView4.Rows(0).Cells(1).Value = .LeftL
             DataGridView4.Rows(0).Cells(2).Value = .RightL
@@ -378,10 +382,9 @@ Public Class 箱梁横断面
         End With
     End Sub
 
-    Private Sub ButtonDel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' The path puts ItemPath directly in front of "共用\截面\", adds the _oub.sec suffix, and uses
-        ' only OutFile.Text, not the selected section folder.
-        fName = ItemPath & "共用\截面\" & OutFile.Text & "_oub.sec"
+    Private Sub ButtonDel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDel1.Click
+        ' The file Save writes: the section named in OutFile, in the chosen section folder.
+        fName = New OutSectionData(ItemPath, FileDir, OutSecID).FileName
         Dim Response As MsgBoxResult
         Dim Prompt As String
         Dim Style As Integer

@@ -87,6 +87,7 @@ Partial Class 有效宽度曲线图
         Me.DataGridView2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1, Me.DataGridViewTextBoxColumn2, Me.DataGridViewTextBoxColumn3})
         Me.DataGridView2.Location = New System.Drawing.Point(12, 20)
         Me.DataGridView2.Name = "DataGridView2"
+        Me.DataGridView2.ContextMenuStrip = Me.ContextMenuStrip1
         Me.DataGridView2.RowHeadersVisible = False
         Me.DataGridView2.RowTemplate.Height = 23
         Me.DataGridView2.Size = New System.Drawing.Size(182, 377)
@@ -156,6 +157,7 @@ Partial Class 有效宽度曲线图
         Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3})
         Me.DataGridView1.Location = New System.Drawing.Point(12, 20)
         Me.DataGridView1.Name = "DataGridView1"
+        Me.DataGridView1.ContextMenuStrip = Me.ContextMenuStrip1
         Me.DataGridView1.RowHeadersVisible = False
         Me.DataGridView1.RowTemplate.Height = 23
         Me.DataGridView1.Size = New System.Drawing.Size(182, 377)

@@ -27,7 +27,8 @@ Public Class 有效宽度曲线图
         FormDll.Edit.Clear(DataGridView1)
         With ValiWidth
             If .Pf.Count > 0 Then
-                DataGridView1.RowCount = .Pf.Count
+                ' RowCount counts the new-record row, so it takes one more than the points.
+                DataGridView1.RowCount = .Pf.Count + 1
                 For i = 0 To .Pf.Count - 1
                     ' Column 0 is only a 1-based row number. Save never reads it.
                     DataGridView1.Rows(i).Cells(0).Value = i + 1
@@ -38,7 +39,7 @@ Public Class 有效宽度曲线图
         End With
         With ValiWidth
             If .Ps.Count > 0 Then
-                DataGridView2.RowCount = .Ps.Count
+                DataGridView2.RowCount = .Ps.Count + 1
                 For i = 0 To .Ps.Count - 1
                     DataGridView2.Rows(i).Cells(0).Value = i + 1
                     DataGridView2.Rows(i).Cells(1).Value = .Ps.bi_Li(i)
