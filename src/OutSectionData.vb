@@ -624,21 +624,21 @@ Public Class OutSectionData
         Log(i) = Math.Abs(SecI.lHoofH - SecJ.lHoofH) < 0.001 : i += 1
         Log(i) = Math.Abs(SecI.lHoofDx - SecJ.lHoofDx) < 0.001 : i += 1
         Log(i) = Math.Abs(SecI.lHoofDy - SecJ.lHoofDy) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.LeftL - SecJ.LeftL) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.LeftD1 - SecJ.LeftD1) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.LeftD2 - SecJ.LeftD2) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.LeftD0 - SecJ.LeftD0) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.LeftH1 - SecJ.LeftH1) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.LeftH2 - SecJ.LeftH2) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.LeftH3 - SecJ.LeftH3) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.LeftSideDx - SecJ.LeftSideDx) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.LeftSideDy - SecJ.LeftSideDy) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.LeftDx1 - SecJ.LeftDx1) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.LeftDy1 - SecJ.LeftDy1) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.LeftDx2 - SecJ.LeftDx2) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.LeftDy2 - SecJ.LeftDy2) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.Lefti1 - SecJ.Lefti1) < 0.001 : i += 1
-        Log(i) = Math.Abs(SecI.Lefti2 - SecJ.Lefti2) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.RightL - SecJ.RightL) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.RightD1 - SecJ.RightD1) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.RightD2 - SecJ.RightD2) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.RightD0 - SecJ.RightD0) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.RightH1 - SecJ.RightH1) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.RightH2 - SecJ.RightH2) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.RightH3 - SecJ.RightH3) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.RightsideDx - SecJ.RightsideDx) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.RightsideDy - SecJ.RightsideDy) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.RightDx1 - SecJ.RightDx1) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.RightDy1 - SecJ.RightDy1) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.RightDx2 - SecJ.RightDx2) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.RightDy2 - SecJ.RightDy2) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.Righti1 - SecJ.Righti1) < 0.001 : i += 1
+        Log(i) = Math.Abs(SecI.Righti2 - SecJ.Righti2) < 0.001 : i += 1
 
         Log(i) = Math.Abs(SecI.rHoofH - SecJ.rHoofH) < 0.001 : i += 1
         Log(i) = Math.Abs(SecI.rHoofDx - SecJ.rHoofDx) < 0.001 : i += 1
