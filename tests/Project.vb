@@ -15,51 +15,64 @@ Public Class Project
     End Sub
 
     ''' <summary>A constant-depth girder of the given spans, 2 m deep, gaps 0.1, written with Data.Write.</summary>
-    Public Function WriteGirder(ByVal Spans As String, Optional ByVal Beam As String = "B1") As Data
-        Dim D As New Data(ItemPath, Beam) With {.LengthSec = "等高度梁", .InputBeamLength = Spans, .InputBeamH = 2,
-            .InputSupportH = "0.1", .InputPadH = "0.2", .InputGap = "0.1", .TopWideth = 12, .LeftSupportToSide = 0.5, .RightSupportToSide = 0.5}
+    Public Function WriteGirder(ByVal Spans As String, Optional ByVal Supports As String = "0.1", Optional ByVal Pads As String = "0.2") As Data
+        Dim D As New Data(ItemPath, "B1") With {.LengthSec = "等高度梁", .InputBeamLength = Spans, .InputBeamH = 2,
+            .InputSupportH = Supports, .InputPadH = Pads, .InputGap = "0.1", .TopWideth = 12, .LeftSupportToSide = 0.5, .RightSupportToSide = 0.5}
         D.Write()
+        D.Input()
         Return D
     End Function
 
-    ''' <summary>An outer section "S1": arms 2.5 m, deck 12 m wide with cross slopes 0.02,-0.02 over 6,6.</summary>
-    Public Function WriteOuter(Optional ByVal Name As String = "S1", Optional ByVal Beam As String = "B1") As OutSectionData
-        Dim O As New OutSectionData(ItemPath, Beam, Name) With {.LeftL = 6, .RightL = 6, .LeftD1 = 2.5, .RightD1 = 2.5,
+    ''' <summary>An outer section: arms 2.5 m, deck 12 m wide with cross slopes 0.02,-0.02 over 6,6, webs sloped 0.2.</summary>
+    Public Function Outer(Optional ByVal Name As String = "S1") As OutSectionData
+        Return New OutSectionData(ItemPath, "B1", Name) With {.LeftL = 6, .RightL = 6, .LeftD1 = 2.5, .RightD1 = 2.5,
             .LeftD2 = 1, .RightD2 = 1, .LeftH1 = 0.2, .RightH1 = 0.2, .LeftH2 = 0.3, .RightH2 = 0.3, .LeftH3 = 0.5, .RightH3 = 0.5,
             .Lefti1 = 0.2, .Righti1 = 0.2, .iInputed = "0.02,-0.02", .ixInputed = "6,6"}
-        O.Write()
-        Return O
     End Function
 
-    ''' <summary>One cell: deck chamfers 0.6 by 0.2, plates 0.25 thick, bottom chamfer 0.3 by 0.2, webs 0.5.</summary>
-    Public Sub WriteInner(Optional ByVal Name As String = "S1", Optional ByVal Beam As String = "B1")
-        Dim D As New DeckData(ItemPath, Beam, Name) With {.BoxNum = 1, .BottomDx = 0.3, .BottomDy = 0.2, .BottomH = 0.25,
-            .LTopDX = {0.6}, .LTopDY = {0.2}, .LTopDX2 = {0}, .LTopDY2 = {0}, .LTopH = {0.25},
-            .RTopDX = {0.6}, .RTopDY = {0.2}, .RTopDX2 = {0}, .RTopDY2 = {0}, .RTopH = {0.25}}
-        D.Write()
-        Dim W As New WebData(ItemPath, Beam, Name) With {.BoxNum = 1, .WebH = {0.5, 0.5}, .WebCenterD = {-3, 3}, .WebLineTransition = {0, 0}}
-        W.Write()
+    ''' <summary>The outer section as Input leaves it: written, then read back.</summary>
+    Public Function Reread(ByVal O As OutSectionData) As OutSectionData
+        O.Write()
+        Dim R As New OutSectionData(ItemPath, "B1", O.SecID)
+        R.Input()
+        Return R
+    End Function
+
+    ''' <summary>Cells of equal plates (top TopH, bottom BottomH, chamfers 0.6 by 0.2 and 0.3 by 0.2) between webs WebH thick.</summary>
+    Public Function Deck(ByVal Name As String, ByVal Boxes As Short, ByVal TopH As Double, ByVal BottomH As Double) As DeckData
+        Dim Same = Function(v As Double) Enumerable.Repeat(v, Boxes).ToArray()
+        Return New DeckData(ItemPath, "B1", Name) With {.BoxNum = Boxes, .BottomDx = 0.3, .BottomDy = 0.2, .BottomH = BottomH,
+            .LTopDX = Same(0.6), .LTopDY = Same(0.2), .LTopDX2 = Same(0), .LTopDY2 = Same(0), .LTopH = Same(TopH),
+            .RTopDX = Same(0.6), .RTopDY = Same(0.2), .RTopDX2 = Same(0), .RTopDY2 = Same(0), .RTopH = Same(TopH)}
+    End Function
+
+    Public Function Webs(ByVal Name As String, ByVal WebH() As Double, ByVal CenterD() As Double) As WebData
+        Return New WebData(ItemPath, "B1", Name) With {.BoxNum = CShort(UBound(WebH)), .WebH = WebH, .WebCenterD = CenterD, .WebLineTransition = New Double(UBound(WebH)) {}}
+    End Function
+
+    Public Sub WriteInner(ByVal Name As String, ByVal Boxes As Short, ByVal TopH As Double, ByVal BottomH As Double, ByVal WebH() As Double)
+        Deck(Name, Boxes, TopH, BottomH).Write()
+        Webs(Name, WebH, New Double(UBound(WebH)) {}).Write()
     End Sub
 
-    ''' <summary>Station files naming section Name at both girder ends, for the given site class.</summary>
-    Public Sub WriteStations(ByVal Site As OutSectionSite, ByVal LastPier As Integer, Optional ByVal Name As String = "S1")
-        Site.Site.Count = 2
-        Site.PierID = {0, LastPier}
-        Site.Xk = {"0", "0"}
-        Site.Zk = {0, 0}
-        Site.Ak = {0, 0}
-        Site.SecID = {Name, Name}
+    ''' <summary>A station file: record i names section Names(i) at offsets Offsets(i) from pier Piers(i).</summary>
+    Public Sub WriteStations(ByVal Site As OutSectionSite, ByVal Piers() As Integer, ByVal Offsets() As String, ByVal Names() As String, Optional ByVal Angles() As Double = Nothing)
+        Site.Site.Count = Piers.Length
+        Site.PierID = Piers
+        Site.Xk = Offsets
+        Site.Zk = Piers.Select(Function(p) CDbl(p)).ToArray()
+        Site.Ak = If(Angles, New Double(UBound(Piers)) {})
+        Site.SecID = Names
         Site.Write()
     End Sub
 
-    ''' <summary>A two-span girder with outer and inner sections at both ends.</summary>
+    ''' <summary>Spans 20,20 with section S1 at both ends, outside and inside (one cell, webs 0.5).</summary>
     Public Function WriteWholeGirder() As Data
         Dim D As Data = WriteGirder("20,20")
-        WriteOuter()
-        WriteInner()
-        D.Input()
-        WriteStations(New OutSectionSite(D), 2)
-        WriteStations(New InSectionSite(D), 2)
+        Outer().Write()
+        WriteInner("S1", 1, 0.25, 0.25, {0.5, 0.5})
+        WriteStations(New OutSectionSite(D), {0, 2}, {"0", "0"}, {"S1", "S1"})
+        WriteStations(New InSectionSite(D), {0, 2}, {"0", "0"}, {"S1", "S1"})
         Return D
     End Function
 
