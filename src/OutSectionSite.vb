@@ -142,6 +142,7 @@ Public Class OutSectionSite
                     Datas(i) = New OutSectionData(ItemPath, BeamIndex, Site.FileIndex(i))
                     Datas(i).Input()
                     Datas(i).X0 = Site.Xi(i)
+                    Datas(i).Angle = Site.Angle(i)
                     ' Section positions are clamped into 0..SumL.
                     If Datas(i).X0 < 0 Then Datas(i).X0 = 0
                     If Datas(i).X0 > Size.SumL Then Datas(i).X0 = Size.SumL
