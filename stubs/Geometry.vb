@@ -18,13 +18,13 @@ Namespace Geometry
 
         ''' <summary>The polyline through the points, each corner with a radius above 0.001 replaced by
         ''' the arc of that radius tangent to its two edges; a closed one ends with its first point.</summary>
-        Friend Function ToPLine(ByVal Pt() As Entity.Point, ByVal Radius() As Double, ByVal Closed As Boolean, ByVal MaxChord As Double) As Entity.PLine
+        Friend Function ToPLine(ByVal Pt() As Entity.Point, ByVal Radius() As Double, ByVal Closed As Boolean, ByVal MaxChord As Double, ByVal MaxAngle As Double) As Entity.PLine
             Dim n As Integer = If(Pt Is Nothing, 0, Pt.Length)
             Dim Out As New List(Of Double())
             For i As Integer = 0 To n - 1
                 Dim HasNeighbours As Boolean = Closed OrElse (i > 0 And i < n - 1)
                 If HasNeighbours AndAlso n > 2 AndAlso Radius(i) > 0.001 Then
-                    Out.AddRange(Arc(Pt((i + n - 1) Mod n).Pt, Pt(i).Pt, Pt((i + 1) Mod n).Pt, Radius(i), MaxChord))
+                    Out.AddRange(Arc(Pt((i + n - 1) Mod n).Pt, Pt(i).Pt, Pt((i + 1) Mod n).Pt, Radius(i), MaxChord, MaxAngle))
                 Else
                     Out.Add(Copy(Pt(i).Pt))
                 End If
@@ -38,8 +38,8 @@ Namespace Geometry
             Return PL
         End Function
 
-        ''' <summary>The fillet at corner c between edges toward a and b, at most 10° a chord.</summary>
-        Private Function Arc(ByVal a() As Double, ByVal c() As Double, ByVal b() As Double, ByVal r As Double, ByVal MaxChord As Double) As List(Of Double())
+        ''' <summary>The fillet at corner c between edges toward a and b, each chord within MaxChord and MaxAngle.</summary>
+        Private Function Arc(ByVal a() As Double, ByVal c() As Double, ByVal b() As Double, ByVal r As Double, ByVal MaxChord As Double, ByVal MaxAngle As Double) As List(Of Double())
             Dim Pts As New List(Of Double())
             Dim la As Double = Maths.Geometry.Distance(c, a), lb As Double = Maths.Geometry.Distance(c, b)
             Dim Theta As Double = 0
@@ -55,7 +55,7 @@ Namespace Geometry
             Dim Sweep As Double = Math.Atan2(T2(1) - O(1), T2(0) - O(0)) - A1
             If Sweep > Math.PI Then Sweep -= 2 * Math.PI
             If Sweep < -Math.PI Then Sweep += 2 * Math.PI
-            Dim StepAngle As Double = Math.PI / 18
+            Dim StepAngle As Double = MaxAngle
             If MaxChord < 2 * r Then StepAngle = Math.Min(StepAngle, 2 * Math.Asin(MaxChord / (2 * r)))
             Dim Count As Integer = Math.Max(1, CInt(Math.Ceiling(Math.Abs(Sweep) / StepAngle - 0.000000001)))
             For k As Integer = 0 To Count
@@ -112,7 +112,7 @@ Namespace Geometry
             For i As Integer = 0 To Num - 1
                 If DX(i) < 0.001 Then Radius(i) = DY(i)
             Next
-            Return ToPLine(Pt, Radius, Closed, Double.MaxValue)
+            Return ToPLine(Pt, Radius, Closed, Double.MaxValue, Math.PI / 18)
         End Function
 
         Public Sub GetBoundingBox(ByRef mn() As Double, ByRef mx() As Double, Optional ByVal third As Object = Nothing)
@@ -174,7 +174,7 @@ Namespace Geometry
 
         ''' <summary>A new closed polyline, corners with R above 0.001 rounded, chords at most step long.</summary>
         Public Function GetPLine(ByVal [step] As Double) As Entity.PLine
-            Return ToPLine(Pt, R, True, [step])
+            Return ToPLine(Pt, R, True, [step], Math.PI)
         End Function
     End Class
 
