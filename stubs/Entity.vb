@@ -7,6 +7,15 @@ Namespace Entity
 
     Public Class Point
         Public Pt() As Double = New Double(2) {}
+
+        ''' <summary>The points sized to n entries, those there kept and new slots filled with new Points.</summary>
+        Friend Shared Function Resize(ByVal Pts() As Point, ByVal n As Integer) As Point()
+            ReDim Preserve Pts(n - 1)
+            For i As Integer = 0 To n - 1
+                If Pts(i) Is Nothing Then Pts(i) = New Point
+            Next
+            Return Pts
+        End Function
     End Class
 
     Public Class Line
@@ -34,10 +43,7 @@ Namespace Entity
 
         ''' <summary>Sizes Pt to PtNum entries, keeping the points there and filling new slots.</summary>
         Public Sub NewPoint()
-            ReDim Preserve Pt(PtNum - 1)
-            For i As Integer = 0 To PtNum - 1
-                If Pt(i) Is Nothing Then Pt(i) = New Point
-            Next
+            Pt = Point.Resize(Pt, PtNum)
         End Sub
 
         Public Sub NewPoint(ByVal n As Integer)
@@ -167,7 +173,7 @@ Namespace Entity.Geometry
 
     Public Module Geometry2D
         Public Function Distance(ByVal p1() As Double, ByVal p2() As Double) As Double
-            Return Math.Sqrt((p2(0) - p1(0)) ^ 2 + (p2(1) - p1(1)) ^ 2)
+            Return Maths.Geometry.Distance(p1, p2)
         End Function
 
         ''' <summary>Where the two lines, taken as endless, meet; Nothing when parallel.</summary>

@@ -4,14 +4,6 @@
 Namespace Geometry
 
     Friend Module Outline
-        Friend Function NewPoints(ByVal Pt() As Entity.Point, ByVal n As Integer) As Entity.Point()
-            ReDim Preserve Pt(n - 1)
-            For i As Integer = 0 To n - 1
-                If Pt(i) Is Nothing Then Pt(i) = New Entity.Point
-            Next
-            Return Pt
-        End Function
-
         Friend Function Copy(ByVal p() As Double) As Double()
             Return New Double() {p(0), p(1), 0}
         End Function
@@ -76,7 +68,7 @@ Namespace Geometry
         Public FileIndex As String
 
         Public Sub NewPts(ByVal n As Integer)
-            Pt = NewPoints(Pt, n)
+            Pt = Entity.Point.Resize(Pt, n)
             ReDim Preserve DX(n - 1)
             ReDim Preserve DY(n - 1)
         End Sub
@@ -168,7 +160,7 @@ Namespace Geometry
         Public R() As Double
 
         Public Sub NewPts(ByVal n As Integer)
-            Pt = NewPoints(Pt, n)
+            Pt = Entity.Point.Resize(Pt, n)
             ReDim Preserve R(n - 1)
         End Sub
 
