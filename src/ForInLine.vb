@@ -16,16 +16,17 @@ Public Class ForInLine
     Public Shared Function GetBoxTopMidLine(ByVal Num As Integer, ByVal OutSec As SecOutLine, ByVal InSec As DeckData, ByVal Web As WebData) As Entity.Line
         Dim TopI As Double()
         Dim TopK() As Double = Nothing
+        Dim TopJ() As Double = Nothing, TopL() As Double = Nothing
         Dim MidLine As Entity.Line
         TopI = Nothing
 
-        ' Only the last chamfer point of each side is kept as an end of the top-plate line. The
-        ' first two outputs go to throwaway temporaries.
-        GetTopLeftCharmferPts(Num, OutSec, InSec, Web, Nothing, Nothing, TopI)
-        GetTopRightCharmferPts(Num, OutSec, InSec, Web, Nothing, Nothing, TopK)
+        ' Only the last chamfer point of each side is kept as an end of the top-plate line: the
+        ' third where there is one, else the second. The first output goes to a throwaway temporary.
+        GetTopLeftCharmferPts(Num, OutSec, InSec, Web, Nothing, TopJ, TopI)
+        GetTopRightCharmferPts(Num, OutSec, InSec, Web, Nothing, TopL, TopK)
         MidLine = New Entity.Line
-        MidLine.Pt1 = TopI
-        MidLine.Pt2 = TopK
+        MidLine.Pt1 = If(TopI, TopJ)
+        MidLine.Pt2 = If(TopK, TopL)
         Return MidLine
     End Function
     '底板中心线

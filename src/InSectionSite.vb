@@ -25,7 +25,7 @@ Public Class InSectionSite
         If Site.Count = 0 Then Exit Sub
         If Site.FileIndex Is Nothing Then Exit Sub
         If Site.FileIndex.Length = 0 Then Exit Sub
-        ReDim Datas(Site.Count - 1), DeckDatas(Site.Count - 1), WebDatas(Site.Count - 1)
+        ReDim Datas(UBound(Site.Xi)), DeckDatas(UBound(Site.Xi)), WebDatas(UBound(Site.Xi))
         Dim i As Integer
         For i = 0 To UBound(DeckDatas)
             Datas(i) = New OutSectionData With {.X0 = Site.Xi(i)}
@@ -422,7 +422,7 @@ Public Class InSectionSite
                 TL1 = DeckDatas(i).BottomDx
                 TR1 = DeckDatas(i + 1).BottomDx
                 T0 = TL1 + (Xk - X0) * (TR1 - TL1) / (X1 - X0 + 0.00000000000000000001)
-                Return TL1
+                Return T0
             End If
         Next
     End Function
@@ -500,7 +500,7 @@ Public Class InSectionSite
         N = GetMaxBoxNum()
         ReDim MinWebD(N), MaxWebD(N)
         For I = 0 To UBound(MinWebD)
-            MinWebD(I) = T(0).WebH(0) : MaxWebD(I) = T(0).WebH(0)
+            MinWebD(I) = T(0).WebH(I) : MaxWebD(I) = T(0).WebH(I)
         Next
         For i = 1 To UBound(T)
             For J As Integer = 0 To T(i).BoxNum

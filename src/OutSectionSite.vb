@@ -133,7 +133,7 @@ Public Class OutSectionSite
             '中间也需要一个过渡段，这个值也是一个假设的值和墩的纵坐标一致
             AutoData()
         Else
-            ReDim Datas(Site.Count - 1)
+            ReDim Datas(UBound(Site.Xi))
             If Site.FileIndex Is Nothing OrElse Site.FileIndex.Length = 0 Then
                 AutoData()
                 OutSectionFile = False
@@ -159,7 +159,7 @@ Public Class OutSectionSite
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub AutoData()
-        ' Two end sections only. The top width is split evenly, e.g. StartTopWideth 12 gives LeftL
+        ' Two end sections only. The top width is split evenly, e.g. TopWideth 12 gives LeftL
         ' = RightL = 6. Angles and centre heights stay zero.
         Site.Count = 2
         ReDim Site.Angle(1)
@@ -172,13 +172,13 @@ Public Class OutSectionSite
         Datas(0) = New OutSectionData
         Datas(0).X0 = 0
         Datas(0).ToCenter = 0
-        Datas(0).LeftL = Size.StartTopWideth / 2
-        Datas(0).RightL = Size.StartTopWideth / 2
+        Datas(0).LeftL = Size.TopWideth / 2
+        Datas(0).RightL = Size.TopWideth / 2
         Datas(1) = New OutSectionData
         Datas(1).X0 = Size.SumL
         Datas(1).ToCenter = 0
-        Datas(1).LeftL = Size.EndTopWideth / 2
-        Datas(1).RightL = Size.EndTopWideth / 2
+        Datas(1).LeftL = Size.TopWideth / 2
+        Datas(1).RightL = Size.TopWideth / 2
     End Sub
 
     Public Function GetMidOutSecData(ByVal Xk As Double) As OutSectionData

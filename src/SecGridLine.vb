@@ -146,10 +146,6 @@ Public Class SecGridLine
                 HoleLine.Pt(Num).Pt(0) = Grid.HoleCenterX(I) - Grid.Width(I) / 2
                 HoleLine.Pt(Num).Pt(1) = BaseH + Grid.HoleLowDy(I)
                 Num += 1
-                HoleLine.Pt(Num) = New Entity.Point '第五个点
-                HoleLine.Pt(Num).Pt(0) = Grid.HoleCenterX(I) - Grid.Width(I) / 2
-                HoleLine.Pt(Num).Pt(1) = BaseH + Grid.Height(I) - Grid.HoleLowDy(I)
-                Num += 1
             ElseIf Math.Abs(Grid.HoleLowDx(I)) < 0.001 And Grid.HoleLowDy(I) < 0.001 Then
                 HoleLine.Pt(Num) = New Entity.Point '第一个点
                 HoleLine.Pt(Num).Pt(0) = Grid.HoleCenterX(I) + Grid.Width(I) / 2

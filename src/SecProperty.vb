@@ -173,7 +173,7 @@ Public Class SecProperty
             FIY = FIY + Math.Abs(Secs(I0).Iy) * FSign + Math.Abs(S_SignA * DisX ^ 2) * FSign
         Next
 
-        Return New DataSec() With {.Y0 = Y, .A = Math.Abs(FA), .IZ = Math.Abs(FIZ), .Iy = Math.Abs(FIY), .Trapezoids = Trapezoid.CombineI_Trapezoid(TzPos, TzNegative)}
+        Return New DataSec() With {.X0 = X, .Y0 = Y, .A = Math.Abs(FA), .IZ = Math.Abs(FIZ), .Iy = Math.Abs(FIY), .Trapezoids = Trapezoid.CombineI_Trapezoid(TzPos, TzNegative)}
     End Function
 End Class
 ''' <summary>

@@ -132,7 +132,7 @@ Public Class GridSite
         If Site.Count = 0 Then
             Exit Sub
         End If
-        ReDim Datas(Site.Count - 1)
+        ReDim Datas(UBound(Site.Xi))
         For i% = 0 To UBound(Datas)
             Datas(i) = New GridData(ItemPath, BeamIndex, Site.FileIndex(i))
             Datas(i).Input()

@@ -82,7 +82,6 @@ Public Class ValidWidth
             S = Bi
             BiLi = Xi - Size.LeftSupportToSide
         Else
-            S = 0.1 * Ltens
             For I = 0 To Size.SpanNum - 1
                 ' Only the first span containing Xi is used. If Xi lies in none, BiLi, LC and
                 ' Ltens stay 0 and the support table applies.
@@ -92,6 +91,7 @@ Public Class ValidWidth
                         ' In the first span BiLi is measured from the left support, not from
                         ' SpanXI.
                         Ltens = Size.SpansL(I) - Size.LeftSupportToSide
+                        S = 0.1 * Ltens
                         LC = FirstSpanRatio * Ltens
                         BiLi = Xi - Size.LeftSupportToSide
                         ' Closer than Bi to the left support, the transition length becomes Bi.
@@ -101,9 +101,11 @@ Public Class ValidWidth
                         End If
                     ElseIf I = Size.SpanNum - 1 Then
                         Ltens = Size.SpansL(I) - Size.RightSupportToSide
+                        S = 0.1 * Ltens
                         LC = LastSpanRatio * Ltens
                     Else
                         Ltens = Size.SpansL(I)
+                        S = 0.1 * Ltens
                         LC = MiddleSpanRatio * Ltens
                         ' Within 0.1 of either end of a middle span, LC drops to 0.2 of the span.
                         If Math.Abs(Xi - Size.SpanXI(I)) < 0.1 Or _

@@ -47,10 +47,10 @@ Public Class WidthData
         Copy.LowWidth = Me.LowWidth
         Copy.tB0 = CType(Me.tB0.Clone, Double())
         Copy.tBmL = CType(Me.tBmL.Clone, Double())
-        Copy.tBmR = Me.tBmR
+        Copy.tBmR = CType(Me.tBmR.Clone, Double())
         Copy.dB0 = CType(Me.dB0.Clone, Double())
         Copy.dBmL = CType(Me.dBmL.Clone, Double())
-        Copy.dBmR = Me.dBmR
+        Copy.dBmR = CType(Me.dBmR.Clone, Double())
 
     End Function
     Public ReadOnly Property DataIndex() As String

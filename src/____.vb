@@ -68,7 +68,7 @@ Public Class ForOutLine
             pLine.NewPoint(pLine.PtNum)
             pLine.Pt(0).Pt(0) = TrueX + Math.Abs(Dx)
             pLine.Pt(0).Pt(1) = TopPLine.GetMidYFromX(pLine.Pt(0).Pt(0))
-            pLine.Pt(1).Pt(0) = pLine.Pt(0).Pt(0)
+            pLine.Pt(1).Pt(0) = -OutSec.LeftWidth
             pLine.Pt(1).Pt(1) = pLine.Pt(0).Pt(1) - OutSec.LeftSideDy
             pLine.Pt(2).Pt(0) = -OutSec.LeftWidth + 0
             pLine.Pt(2).Pt(1) = TopPLine.GetMidYFromX(pLine.Pt(2).Pt(0)) - OutSec.LeftH1
@@ -538,6 +538,7 @@ Public Class GridData
                 ' Each opening is a Width × Height rectangle less its top and bottom corner terms.
                 ' For example, width 1, height 2, top Dx 0.2 and Dy 0.3 give 2 - 0.06 = 1.94.
                 TempArea = Height(i) * Width(i)
+                TempArea1 = 0 : TempArea2 = 0
                 If HoleTopDx(i) > 0.001 And HoleTopDy(i) > 0.001 Then
                     TempArea1 = HoleTopDx(i) * HoleTopDy(i)
                 ElseIf HoleTopDx(i) < 0.001 And HoleTopDy(i) > 0.001 Then

@@ -198,21 +198,20 @@ Namespace Entity.Geometry
             Return Nothing
         End Function
 
-        ''' <summary>The chamfer cutting a corner: Pt1 on corner→pA dy below or above the corner, Pt2 on
-        ''' corner→pB dx beside it (measured along a line that has no such rise or run).</summary>
+        ''' <summary>The chamfer cutting a corner: Pt1 on corner→pA and Pt2 on corner→pB, Pt2 lying dx
+        ''' across and dy up or down from Pt1, each the way pB's edge turns from pA's.</summary>
         Public Function GetCharmferLine(ByVal pA() As Double, ByVal corner() As Double, ByVal pB() As Double, ByVal dx As Double, ByVal dy As Double) As Line
+            Dim L As Double = Distance(corner, pA), M As Double = Distance(corner, pB)
+            Dim ax As Double = (pA(0) - corner(0)) / L, ay As Double = (pA(1) - corner(1)) / L
+            Dim bx As Double = (pB(0) - corner(0)) / M, by As Double = (pB(1) - corner(1)) / M
+            Dim Across As Double = Math.Sign(bx - ax) * dx, Rise As Double = Math.Sign(by - ay) * dy
+            ' Pt2 - Pt1 = t·b - s·a = (Across, Rise), solved for s and t.
+            Dim Den As Double = ax * by - ay * bx
+            Dim s As Double = (bx * Rise - by * Across) / Den, t As Double = (ax * Rise - ay * Across) / Den
             Dim Chamfer As New Line
-            Chamfer.Pt1 = AlongTo(corner, pA, dy, 1)
-            Chamfer.Pt2 = AlongTo(corner, pB, dx, 0)
+            Chamfer.Pt1 = New Double() {corner(0) + s * ax, corner(1) + s * ay, 0}
+            Chamfer.Pt2 = New Double() {corner(0) + t * bx, corner(1) + t * by, 0}
             Return Chamfer
-        End Function
-
-        Private Function AlongTo(ByVal corner() As Double, ByVal toward() As Double, ByVal d As Double, ByVal axis As Integer) As Double()
-            Dim L As Double = Distance(corner, toward)
-            Dim ux As Double = (toward(0) - corner(0)) / L, uy As Double = (toward(1) - corner(1)) / L
-            Dim Part As Double = Math.Abs(If(axis = 0, ux, uy))
-            Dim s As Double = If(Part < 0.000000001, d, d / Part)
-            Return New Double() {corner(0) + s * ux, corner(1) + s * uy, 0}
         End Function
     End Module
 

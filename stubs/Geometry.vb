@@ -207,8 +207,8 @@ Namespace Geometry
     End Class
 
     ''' <summary>A trapezoid with horizontal top and bottom about the vertical axis at X0; a Negative
-    ''' one is a hole and counts with negative area and inertia.</summary>
-    Public Class Trapezoid
+    ''' one is a hole and counts with negative area and inertia. A value: each copy is its own.</summary>
+    Public Structure Trapezoid
         Public X0 As Double
         Public Y1 As Double
         Public Y2 As Double
@@ -309,6 +309,6 @@ Namespace Geometry
             If All.Count = 0 Then Return Nothing
             Return All.ToArray()
         End Function
-    End Class
+    End Structure
 
 End Namespace

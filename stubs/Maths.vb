@@ -72,15 +72,15 @@ Namespace Maths
             Return New Double() {p0(0) + d * (p1(0) - p0(0)) / L, p0(1) + d * (p1(1) - p0(1)) / L, 0}
         End Function
 
-        ''' <summary>The point d from p0, square to p0→p1, on its right (clockwise).</summary>
+        ''' <summary>The point d from p1, square to p0→p1, on its right (clockwise).</summary>
         Public Shared Function RightPoint(ByVal p0() As Double, ByVal p1() As Double, ByVal d As Double) As Double()
             Dim Ahead() As Double = PointAtLine(d, p0, p1)
-            Return New Double() {p0(0) + (Ahead(1) - p0(1)), p0(1) - (Ahead(0) - p0(0)), 0}
+            Return New Double() {p1(0) + (Ahead(1) - p0(1)), p1(1) - (Ahead(0) - p0(0)), 0}
         End Function
 
         Public Shared Function LeftPoint(ByVal p0() As Double, ByVal p1() As Double, ByVal d As Double) As Double()
             Dim Ahead() As Double = PointAtLine(d, p0, p1)
-            Return New Double() {p0(0) - (Ahead(1) - p0(1)), p0(1) + (Ahead(0) - p0(0)), 0}
+            Return New Double() {p1(0) - (Ahead(1) - p0(1)), p1(1) + (Ahead(0) - p0(0)), 0}
         End Function
 
         ''' <summary>Centre of the circle of radius r tangent to corner→pA and corner→pB.</summary>

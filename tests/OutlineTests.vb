@@ -3,6 +3,15 @@ Public Class OutlineTests
         Return PL.Pt.Take(PL.PtNum).Select(Function(q) Math.Round(q.Pt(0), 3).ToString("0.###") & "," & Math.Round(q.Pt(1), 3).ToString("0.###")).ToArray()
     End Function
 
+    ''' <summary>The area a closed polyline encloses.</summary>
+    Private Shared Function Area(ByVal PL As Entity.PLine) As Double
+        Dim Twice As Double
+        For i As Integer = 0 To PL.PtNum - 2
+            Twice += PL.Pt(i).Pt(0) * PL.Pt(i + 1).Pt(1) - PL.Pt(i + 1).Pt(0) * PL.Pt(i).Pt(1)
+        Next
+        Return Math.Abs(Twice) / 2
+    End Function
+
     ''' <summary>The outline of the project's outer section with the named fields changed.</summary>
     Private Shared Function Outline(ByVal P As Project, ByVal ParamArray Changes() As Object) As SecOutLine
         Dim O As OutSectionData = P.Outer()
@@ -32,7 +41,8 @@ Public Class OutlineTests
     Public Sub ArmEdgesAreStraightConcaveOrConvex()
         Using P As New Project()
             Dim Concave As SecOutLine = Outline(P, "LeftSideDx", 0.3, "LeftSideDy", 0.1)
-            Assert.Equal({"-5.7,-0.114", "-5.7,-0.214", "-6,-0.32"}, Pts(Concave.LeftArmSide))
+            ' The concave tip cuts the corner as the right one does: across to the edge, then down.
+            Assert.Equal({"-5.7,-0.114", "-6,-0.214", "-6,-0.32"}, Pts(Concave.LeftArmSide))
             Dim Convex As SecOutLine = Outline(P, "LeftSideDx", -0.3, "LeftSideDy", 0.1)
             Assert.Equal({"-5.7,-0.114", "-5.7,-0.214", "-6,-0.214", "-6,-0.32"}, Pts(Convex.LeftArmSide))
             ' With a one-way slope the right edge is as deep as the deck line at its own end.
@@ -48,7 +58,9 @@ Public Class OutlineTests
             Dim S As SecOutLine = Outline(P, "RightHalfHoleDiameter", 0.1, "RightHalfHoleToSideX", 0.3)
             Dim Groove = S.OutPLine.Pt.Where(Function(q) q.Pt(0) > 5.64 And q.Pt(0) < 5.76).ToList()
             Assert.NotEmpty(Groove)
-            Assert.True(Groove.Max(Function(q) q.Pt(1)) > -0.33)
+            ' A half circle of radius 0.05 about its centre on the underside, to the millimetre the outline keeps.
+            Dim C() As Double = ForOutLine.GetRightArmLowArcCenter(S.OutSec)
+            Assert.Equal(0.05, Groove.Max(Function(q) q.Pt(1)) - C(1), 3)
             Assert.DoesNotContain(S.OutPLine.Pt, Function(q) q.Pt(0) < -5.6 And q.Pt(0) > -5.8)
         End Using
     End Sub
@@ -99,7 +111,15 @@ Public Class OutlineTests
             Assert.Equal({0.0, 0.3}, {Cells(0), Cells(1)})
             Dim Bottom As Entity.Line = Cells.BoxLowMidLine(0)
             Assert.Equal({-1.75, -1.75}, {Math.Round(Bottom.Pt1(1), 9), Math.Round(Bottom.Pt2(1), 9)})
-            Assert.Equal(Cells.BoxLowLeftCorner(0).Pt(0) + 0.3, Bottom.Pt1(0), 9)
+            ' Each chamfer runs between its two edges, its ends as far across and up or down as it is wide and high.
+            Dim Low As Entity.Line = Cells.LeftLowCharmferLine(0)
+            Assert.Equal({0.3, -0.2}, {Math.Round(Low.Pt2(0) - Low.Pt1(0), 9), Math.Round(Low.Pt2(1) - Low.Pt1(1), 9)})
+            Assert.Equal(Low.Pt2, Bottom.Pt1)
+            Dim Top As Entity.PLine = Cells.LeftTopCharmferLine(0)
+            Assert.Equal({2.0, 0.6, 0.2}, {Top.PtNum, Math.Round(Top.Pt2(0) - Top.Pt1(0), 9), Math.Round(Top.Pt2(1) - Top.Pt1(1), 9)})
+            Assert.Equal(Top.Pt2, Cells.BoxTopMidLine(0).Pt1)
+            ' The corners' quadrilateral, 3.9635, less the chamfer triangles 0.0599, 0.0636, 0.026 and 0.03.
+            Assert.Equal(3.784, Area(Cells.InPLines(0)), 3)
             Assert.Equal(-0.2 - 0.3, Bottom.Pt2(0), 9)
         End Using
     End Sub
@@ -119,7 +139,8 @@ Public Class OutlineTests
             Assert.Equal(Cell.Pt.Min(Function(q) q.Pt(1)) + 0.1, Chamfer.Pt.Min(Function(q) q.Pt(1)), 3)
             Assert.InRange(Cell.Pt.Max(Function(q) q.Pt(0)) - Chamfer.Pt.Max(Function(q) q.Pt(0)), 0.1, 0.13)
             Assert.Equal({"-2,-0.5", "-1,-0.5", "-1,-1.5", "-2,-1.5", "-2,-0.5"}, Pts(Lines.HoleLines(0)))
-            Assert.Equal(10, Lines.HoleLines(1).PtNum)
+            ' Four top and four bottom points and the closing one: nothing beyond the chamfers.
+            Assert.Equal(9, Lines.HoleLines(1).PtNum)
             Assert.Contains("-0.3,-0.5", Pts(Lines.HoleLines(1)))
             Dim Round As Entity.PLine = Lines.HoleLines(2)
             Assert.Equal(21, Round.PtNum)

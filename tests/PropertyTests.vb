@@ -26,6 +26,10 @@ Public Class PropertyTests
         Assert.Equal(2.5, Net.IZ, 9)
         Assert.Equal({False, True}, Net.Trapezoids.Select(Function(t) t.Negative).ToArray())
         Assert.Equal(Net.A, SecProperty.GetSecProperty(Net.Trapezoids).A, 9)
+        ' The parts themselves are left as they were.
+        Assert.Equal(2.0, SecProperty.GetSecProperty(Hole.Trapezoids).A, 9)
+        Dim Right As DataSec = SecProperty.GetSecProperty({New Trapezoid With {.X0 = 1, .Y2 = 1, .B1 = 2, .B2 = 2}})
+        Assert.Equal(1.0, SecProperty.CombineSecProperty({Right, Right}).X0, 9)
 
         Dim Mid As DataSec = SecProperty.GetMidSection(Outer, SecProperty.GetSecProperty({Box(0, 2, 2)}), True)
         Assert.Equal(6.0, Mid.A)
@@ -70,7 +74,10 @@ Public Class PropertyTests
             Dim Three As Data = P.WriteGirder("20,20,20")
             Assert.Equal(0.976496, W.GetKB(Three, 1, 10), 6)
             Assert.Equal(3 * 0.631481481, W.GetKB(Three, 3, 30), 6)
-            Assert.Equal(3 * 0.247, W.GetKB(Three, 3, 20.05), 9)
+            ' Near a middle span's start LC is 0.2 of the span, and over S = 0.1 · 20 Ps blends into Pf.
+            Assert.Equal(3 * (0.148 + (0.247 - 0.148) * 0.05 / 2), W.GetKB(Three, 3, 20.05), 9)
+            Dim Two As Data = P.WriteGirder("20,20")
+            Assert.Equal({1.774105, 1.531229, 2.01698}, {19.5, 20, 21}.Select(Function(x) Math.Round(W.GetKB(Two, 4, x), 6)))
         End Using
     End Sub
 

@@ -106,8 +106,8 @@ Public Class SectionDataTests
             Assert.Equal({2.7, 4.5}, {Math.Round(R.TopWidth, 9), Math.Round(R.LowWidth, 9)})
             Assert.True(WidthData.TheSame(R.Copy(), R))
             Dim C As WidthData = R.Copy()
-            C.tB0(0) = 5
-            Assert.Equal(1.0, R.tB0(0))
+            C.tB0(0) = 5 : C.tBmR(0) = 5 : C.dBmR(0) = 5
+            Assert.Equal({1.0, 0.1, 0.5}, {R.tB0(0), R.tBmR(0), R.dBmR(0)})
             Assert.False(WidthData.TheSame(C, R))
         End Using
     End Sub

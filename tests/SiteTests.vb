@@ -43,16 +43,33 @@ Public Class SiteTests
     End Sub
 
     <Fact>
-    Public Sub WithoutStationsTheTopWidthsMakeTwo()
+    Public Sub RecordsWithSeveralOffsetsGiveOnePositionEach()
         Using P As New Project()
             Dim D As Data = P.WriteGirder("20,20")
-            D.StartTopWideth = 12 : D.EndTopWideth = 10
+            P.Outer().Write()
+            P.WriteInner("S1", 1, 0.25, 0.25, {0.5, 0.5})
+            Call New GridData(P.ItemPath, "B1", "G1") With {.Thickness = 0.4}.Write()
+            P.WriteStations(New OutSectionSite(D), {0, 1, 2}, {"0", "-1,1", "0"}, {"S1", "S1", "S1"})
+            P.WriteStations(New InSectionSite(D), {0, 1, 2}, {"0", "-1,1", "0"}, {"S1", "S1", "S1"})
+            P.WriteStations(New GridSite(D), {1}, {"-5,5"}, {"G1"})
+            Dim S As New Section(P.ItemPath, "B1")
+            Assert.Equal(New Double() {0, 19, 21, 40}, S.OutSection.Datas.Select(Function(o) o.X0))
+            Assert.Equal(New Double() {0, 19, 21, 40}, S.InSection.Datas.Select(Function(o) o.X0))
+            Assert.Equal(New Double() {0, 19, 21, 40}, S.InSection.WebDatas.Select(Function(o) o.X0))
+            Assert.Equal(New Double() {15, 25}, S.Grids.Datas.Select(Function(g) g.X0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WithoutStationsTheGirderWidthMakesTwo()
+        Using P As New Project()
+            Dim D As Data = P.WriteGirder("20,20")
             Dim Site As New OutSectionSite(D)
             Site.GetDatas()
             Assert.False(Site.OutSectionFile)
             Assert.Equal(2, Site.Datas.Length)
-            Assert.Equal({6.0, 5.0}, {Site.Datas(0).RightL, Site.Datas(1).LeftL})
-            Assert.Equal(5.5, Site.GetLeftWidth(20), 9)
+            Assert.Equal({6.0, 6.0, 6.0, 6.0}, {Site.Datas(0).LeftL, Site.Datas(0).RightL, Site.Datas(1).LeftL, Site.Datas(1).RightL})
+            Assert.Equal(6.0, Site.GetLeftWidth(20), 9)
             Assert.True(Site.IfTwoArmsBeSame())
         End Using
     End Sub
@@ -90,6 +107,9 @@ Public Class SiteTests
             Dim D As Data = P.WriteGirder("20,20")
             P.WriteInner("S1", 1, 0.25, 0.25, {0.5, 0.5})
             P.WriteInner("S2", 2, 0.35, 0.45, {0.7, 0.4, 0.7})
+            Dim Wide As DeckData = P.Deck("S2", 2, 0.35, 0.45)
+            Wide.BottomDx = 0.5
+            Wide.Write()
             P.WriteStations(New InSectionSite(D), {0, 1, 1, 2}, {"0", "0", "0.005", "0"}, {"S1", "S2", "S1", "S1"})
             Dim Site As New InSectionSite(D)
             Site.GetDatas()
@@ -107,7 +127,8 @@ Public Class SiteTests
             Dim Outer As New OutSectionSite(D) With {.Datas = {P.Outer(), P.Outer()}}
             Outer.Datas(1).X0 = 40
             Assert.Equal(0.6 * Math.Sqrt(1.04), Site.GetWebThickness(10, Outer.Datas, True)(0), 6)
-            Assert.Equal(Math.Sqrt(0.13), Site.GetBoxLowChamferLength(10), 6)
+            Assert.Equal((Math.Sqrt(0.13) + Math.Sqrt(0.29)) / 2, Site.GetBoxLowChamferLength(10), 6)
+            Assert.Equal(0.4, Site.GetBoxLowChamferDX(10), 6)
             Assert.Equal(Math.Sqrt(0.4), Site.GetBoxTopLeftChamferLength(10)(0), 6)
             Assert.Equal(0.6, Site.GetTopRightChamferDX(30)(0), 6)
 
@@ -115,7 +136,8 @@ Public Class SiteTests
             Assert.Equal(4, Site.GetRangeDeckData(5, 30).Length)
             Dim MaxWeb() As Double = Nothing, MinWeb() As Double = Nothing
             Site.GetMaxMinWebThickness(5, 30, MaxWeb, MinWeb)
-            Assert.Equal({0.7, 0.5}, {MaxWeb(0), MinWeb(0)})
+            ' Each web starts from its own thickness: web 1 is 0.5 at most, though web 0 reaches 0.55 at x = 5.
+            Assert.Equal({0.7, 0.5, 0.5, 0.4}, {MaxWeb(0), MinWeb(0), MaxWeb(1), MinWeb(1)})
         End Using
     End Sub
 
@@ -123,14 +145,14 @@ Public Class SiteTests
     Public Sub DiaphragmsAreCutAtTheBeamEnds()
         Using P As New Project()
             Dim D As Data = P.WriteGirder("20,20")
-            Dim G As New GridData(P.ItemPath, "B1", "G1") With {.Thickness = 0.4, .tDx = 0.1, .wDx = 1, .HoleNum = 1,
-                .HoleCenterX = {0}, .LowHy = {0.5}, .Width = {1}, .Height = {2}, .HoleTopDx = {0.2}, .HoleTopDy = {0.3}, .HoleLowDx = {0}, .HoleLowDy = {0}}
+            Dim G As New GridData(P.ItemPath, "B1", "G1") With {.Thickness = 0.4, .tDx = 0.1, .wDx = 1, .HoleNum = 2,
+                .HoleCenterX = {-1, 1}, .LowHy = {0.5, 0.5}, .Width = {1, 1}, .Height = {2, 1}, .HoleTopDx = {0.2, 0}, .HoleTopDy = {0.3, 0}, .HoleLowDx = {0, 0}, .HoleLowDy = {0, 0}}
             G.Write()
             P.WriteStations(New GridSite(D), {0, 1, 2}, {"0", "0", "0"}, {"G1", "G1", "G1"})
             Dim Site As New GridSite(D)
             Site.GetDatas()
             Dim First As GridData = Site.Datas(0)
-            Assert.Equal(1.94, First.GetHoleArea(), 9)
+            Assert.Equal(1.94 + 1, First.GetHoleArea(), 9)
             Assert.Equal(0.2, First.X0, 9)
             Assert.Equal({0.0, 0.0, 1.0}, {First.LeftWDx, First.LeftTDx, First.rightWDx})
             Assert.Equal(0.0, Site.Datas(2).rightWDx, 9)
