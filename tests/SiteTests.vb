@@ -106,10 +106,10 @@ Public Class SiteTests
         Using P As New Project()
             Dim D As Data = P.WriteGirder("20,20")
             P.WriteInner("S1", 1, 0.25, 0.25, {0.5, 0.5})
-            P.WriteInner("S2", 2, 0.35, 0.45, {0.7, 0.4, 0.7})
             Dim Wide As DeckData = P.Deck("S2", 2, 0.35, 0.45)
             Wide.BottomDx = 0.5
             Wide.Write()
+            P.Webs("S2", {0.7, 0.4, 0.7}, New Double(2) {}).Write()
             P.WriteStations(New InSectionSite(D), {0, 1, 1, 2}, {"0", "0", "0.005", "0"}, {"S1", "S2", "S1", "S1"})
             Dim Site As New InSectionSite(D)
             Site.GetDatas()
