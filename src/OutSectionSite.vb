@@ -447,8 +447,8 @@ Public Class OutSectionSite
     Public Function GetSectionCenterToLine(ByVal XK As Double) As Double
         Dim I As Integer
         Dim V As Double
-        Dim Cn As Integer = Site.Count - 1
         If Site.Xi Is Nothing Then Return 0
+        Dim Cn As Integer = UBound(Site.Xi)
         ' Positions outside the stored range use the first or last pair of positions, which needs
         ' at least two entries.
         If XK <= Site.Xi(0) Then

@@ -57,6 +57,8 @@ Public Class SiteTests
             Assert.Equal(New Double() {0, 19, 21, 40}, S.InSection.Datas.Select(Function(o) o.X0))
             Assert.Equal(New Double() {0, 19, 21, 40}, S.InSection.WebDatas.Select(Function(o) o.X0))
             Assert.Equal(New Double() {15, 25}, S.Grids.Datas.Select(Function(g) g.X0))
+            ' Centre heights are the pier numbers: 1 on the record with two offsets, 2 at the last position.
+            Assert.Equal(New Double() {1, 1.5, 2}, {20, 30.5, 40}.Select(Function(x) Math.Round(S.OutSection.GetSectionCenterToLine(x), 9)))
         End Using
     End Sub
 
