@@ -82,7 +82,7 @@ Namespace Entity
 
         Private Function YOn(ByVal i As Integer, ByVal x As Double) As Double
             Dim a() As Double = Pt(i).Pt, b() As Double = Pt(i + 1).Pt
-            Return a(1) + (b(1) - a(1)) * (x - a(0)) / (b(0) - a(0))
+            Return Maths.Geometry.MidValue(a(0), a(1), b(0), b(1), x)
         End Function
 
         Public Function GetMidPointFromX(ByVal x As Double) As Double()
