@@ -176,6 +176,7 @@ Public Class Data
                 SpanNum = UBound(x) + 1
             Else
                 MsgBox("没有梁部跨长数据")
+                FileClose(2)
                 Exit Sub
             End If
             ReDim SpansL(SpanNum - 1)
@@ -436,7 +437,6 @@ Public Class Data
         FilePutObject(3, RightSideDx)
         FilePutObject(3, RightSideDy)
 
-        SumL = 0
         Dim i As Integer
         If LengthSec = "等高度梁" Then
             FilePutObject(3, InputBeamH)

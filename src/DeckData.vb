@@ -76,6 +76,8 @@ Public Class DeckData
             Next i
         End If
         FileClose(3)
+        ' A truncated or unreadable file is reported; the fields read before the failure stay.
+        If Err.Number <> 0 Then MsgBox(FileName & " 梁的内截面数据读取失败：" & Err.Description)
     End Sub
 
 
@@ -104,6 +106,7 @@ Public Class DeckData
             Next I
         End If
         FileClose(4)
+        If Err.Number <> 0 Then MsgBox(FileName & " 梁的内截面数据保存失败：" & Err.Description)
     End Sub
 
     '检验数据是否有

@@ -340,6 +340,7 @@ Public Class OutSectionData
         FilePutObject(16, RightHalfHoleToSideX)
 
         FileClose(16)
+        If Err.Number <> 0 Then MsgBox(FileName & " 梁的外截面数据保存失败：" & Err.Description)
 
 
     End Sub
@@ -374,7 +375,8 @@ Public Class OutSectionData
     Public Function GetMidTopi(ByVal Topi() As Double, ByVal topXi() As Double, ByVal Xi As Double) As Double
         Dim i As Integer
         For i = 1 To UBound(topXi)
-            If Xi > topXi(i - 1) And Xi < topXi(i) Then
+            ' A break point takes the slope of the piece that ends there, as GetTopLine does.
+            If Xi > topXi(i - 1) And Xi <= topXi(i) Then
                 Dim topi1 As Double
                 topi1 = Topi(i)
                 Return topi1
@@ -517,6 +519,8 @@ Public Class OutSectionData
         ' Heights are relative to the origin set in GetTopLine; a deck entirely below -1000 would
         ' return -1000.
         Dim MaxY As Double = -1000
+        ' With no deck line (no section read) there are no points, as for MaxTopY.
+        If PL Is Nothing Then Return MaxY
         For i = 0 To PL.PtNum - 1
             If MaxY < PL.Pt(i).Pt(1) Then
                 MaxY = PL.Pt(i).Pt(1)

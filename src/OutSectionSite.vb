@@ -296,6 +296,7 @@ Public Class OutSectionSite
             For i As Integer = 0 To I1 - 1
                 .Topi(i) = A0.Topi(i) + (K) * (A1.Topi(i) - A0.Topi(i))
                 .TopXi(i) = A0.TopXi(i) + (K) * (A1.TopXi(i) - A0.TopXi(i))
+                .TopYi(i) = A0.TopYi(i) + (K) * (A1.TopYi(i) - A0.TopYi(i))
             Next
         End With
         Return A

@@ -55,12 +55,11 @@ Public Class SecData
         ' The two header paths come first, then the main and additional group files.
         ReDim FileAll(1) : FileAll(0) = MainFileIndex : FileAll(1) = AddFileIndex
 
-        ' These wildcards match the group files of every section in the beam folder, not only this
-        ' SecID.
-        FileDir = ItemPath & BeamIndex & "\*_msc.bin"
+        ' These wildcards match this SecID's group files only, as SecFileIndex names them.
+        FileDir = ItemPath & BeamIndex & "\" & SecID & "_*_msc.bin"
         File0 = Maths.Files.GetFiles(FileDir)
 
-        FileDir = ItemPath & BeamIndex & "\*_asc.bin"
+        FileDir = ItemPath & BeamIndex & "\" & SecID & "_*_asc.bin"
         File1 = Maths.Files.GetFiles(FileDir)
 
         FileAll = Maths.Array.AddArray(FileAll, File0)
@@ -227,7 +226,8 @@ Public Class SecData
     ''' </summary>
     Public Sub WriteSec(ByRef Data As SectionData, ByVal Main As Boolean)
 
-        ' Any error, such as a group element left Nothing, is passed over and writing goes on.
+        ' Any error, such as a group element left Nothing, is passed over and writing goes on; a
+        ' file that cannot be opened is reported.
         On Error Resume Next
 
         Dim FileId As String
@@ -239,6 +239,7 @@ Public Class SecData
         End If
 
         FileOpen(13, FileId, OpenMode.Binary)
+        If Err.Number <> 0 Then MsgBox(FileId & " 截面数据保存失败：" & Err.Description) : Exit Sub
 
         ' Fields are written in the same order InputSec reads them, and group files use the same
         ' SecFileIndex names.

@@ -61,7 +61,8 @@ Public Class SecOutLine
             N0 += 1
         Next
         Dim ArmSide As PLine = ForOutLine.GetLeftArmSide(OutSec)
-        For i As Integer = 0 To ArmSide.PtNum - 1
+        ' A section with no arm (arm length below 0.001) has no arm side.
+        For i As Integer = 0 To If(ArmSide Is Nothing, -1, ArmSide.PtNum - 1)
             OutPt.Pt(N0).Pt = CType(ArmSide.Pt(i).Pt.Clone, Object)
             N0 += 1
         Next
@@ -90,11 +91,13 @@ Public Class SecOutLine
             N0 += 1
         Next
         ArmSide = ForOutLine.GetRightArmSide(OutSec)
-        For i As Integer = ArmSide.PtNum - 1 To 0 Step -1
+        For i As Integer = If(ArmSide Is Nothing, -1, ArmSide.PtNum - 1) To 0 Step -1
             OutPt.Pt(N0).Pt = CType(ArmSide.Pt(i).Pt.Clone, Object)
             N0 += 1
         Next
-        OutPt.Num = N0 - 1 '定点个数值比边的数量大1
+        ' The last arm side point repeats the first point and is left out; with no right arm side
+        ' the last point is the web top and stays.
+        OutPt.Num = If(ArmSide Is Nothing, N0, N0 - 1) '定点个数值比边的数量大1
         OutPt.NewPts(OutPt.Num)
         OutPt = OutPt.ClearPt '判断是否删除重合点
 

@@ -428,8 +428,9 @@ Public Class ShrinkCreep
         Else
             K = 0.31
         End If
+        ' As for creep, strengths above 32.4 scale the strain by sqrt(32.4/Fck).
         If Fck > 32.4 Then
-            K = K * ((32.4 / Fck)) ^ 2
+            K = K * ((32.4 / Fck)) ^ 0.5
         End If
         Return K
 

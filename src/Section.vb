@@ -293,5 +293,6 @@ Public Class Holes
         FilePutObject(11, WorkerHoleLeftX)
         FilePutObject(11, WorkerHoleRightX) : FilePutObject(11, WorkerHoleY) : FilePutObject(11, WorkerHoleDiameter)
         FileClose(11)
+        If Err.Number <> 0 Then MsgBox(FileName & " 孔洞数据保存失败：" & Err.Description)
     End Sub
 End Class

@@ -55,6 +55,7 @@ Public Class WebData
             Next
         End If
         FileClose(3)
+        If Err.Number <> 0 Then MsgBox(FileName & " 梁的腹板数据读取失败：" & Err.Description)
 
     End Sub
     Public Sub Write()
@@ -71,5 +72,6 @@ Public Class WebData
             Next
         End If
         FileClose(4)
+        If Err.Number <> 0 Then MsgBox(FileName & " 梁的腹板数据保存失败：" & Err.Description)
     End Sub
 End Class

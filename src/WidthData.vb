@@ -63,7 +63,7 @@ Public Class WidthData
 
     Public Shared Function TheSame(ByVal WI As WidthData, _
             ByVal WJ As WidthData) As Boolean
-        ' One flag per compared value, 1 + 6 * Count in all, so Count may not exceed 166.
+        ' One flag per compared value, 2 + 6 * Count in all, so Count may not exceed 166.
         Dim B(1000) As Boolean
         Dim I, J As Integer
 
@@ -73,6 +73,8 @@ Public Class WidthData
         J = 0
         ' Values within 0.001 of each other count as equal.
         B(J) = Math.Abs(WI.TopWidth - WJ.TopWidth) < 0.001
+        J = J + 1
+        B(J) = Math.Abs(WI.LowWidth - WJ.LowWidth) < 0.001
         J = J + 1
 
         For I = 0 To WI.Count - 1
@@ -142,22 +144,23 @@ Public Class WidthData
         On Error Resume Next
         Dim I As Integer
         FileOpen(3, DataIndex, OpenMode.Binary)
-        ' Order must match Input.
+        ' Order must match Input. Each width is rounded to the millimetre and stored as a Double.
         FilePutObject(3, Count)
         If Count > 0 Then
             For I = 0 To Count - 1
-                FilePutObject(3, FormatCurrency(tB0(I), 3))
-                FilePutObject(3, FormatCurrency(tBmL(I), 3))
-                FilePutObject(3, FormatCurrency(tBmR(I), 3))
-                FilePutObject(3, FormatCurrency(dB0(I), 3))
-                FilePutObject(3, FormatCurrency(dBmL(I), 3))
-                FilePutObject(3, FormatCurrency(dBmR(I), 3))
+                FilePutObject(3, CDbl(FormatCurrency(tB0(I), 3)))
+                FilePutObject(3, CDbl(FormatCurrency(tBmL(I), 3)))
+                FilePutObject(3, CDbl(FormatCurrency(tBmR(I), 3)))
+                FilePutObject(3, CDbl(FormatCurrency(dB0(I), 3)))
+                FilePutObject(3, CDbl(FormatCurrency(dBmL(I), 3)))
+                FilePutObject(3, CDbl(FormatCurrency(dBmR(I), 3)))
             Next
         Else
-            FilePutObject(3, FormatCurrency(TopWidth, 3))
-            FilePutObject(3, FormatCurrency(LowWidth, 3))
+            FilePutObject(3, CDbl(FormatCurrency(TopWidth, 3)))
+            FilePutObject(3, CDbl(FormatCurrency(LowWidth, 3)))
         End If
         FileClose(3)
+        If Err.Number <> 0 Then MsgBox(DataIndex & " 宽度数据保存失败：" & Err.Description)
 
     End Sub
 End Class

@@ -177,11 +177,27 @@ Public Class 箱梁内腔
             Return
         End If
         ' From here a failing assignment is skipped and the next line runs, so Write is still
-        ' reached.
+        ' reached. Blank boxes and cells are saved as 0; any other text must be a number, and the
+        ' count must be the one the grid rows were made for.
         On Error Resume Next
         If ComboBoxNum.Text = "" Then
             MsgBox("箱梁室数未输入！") : Exit Sub
         End If
+        If ComboBoxNum.Text <> CStr(BoxNum) Then
+            MsgBox("箱梁室数与表格行数不符，截面文件没有保存！") : Exit Sub
+        End If
+        For Each Box As TextBox In New TextBox() {TextBdx, TextBdy, TextBh}
+            If Trim(Box.Text) <> "" And Not IsNumeric(Box.Text) Then
+                MsgBox("底板尺寸输入错误，截面文件没有保存！") : Exit Sub
+            End If
+        Next
+        For Each Row As DataGridViewRow In DataGridView1.Rows
+            For Each Cell As DataGridViewCell In Row.Cells
+                If Cell.ColumnIndex > 0 And Trim(Cell.Value & "") <> "" And Not IsNumeric(Cell.Value) Then
+                    MsgBox("第" & Row.Index + 1 & "室数据输入错误，截面文件没有保存！") : Exit Sub
+                End If
+            Next
+        Next
         InSection = New DeckData(ItemPath, FileDir, InSecID)
 
         With InSection

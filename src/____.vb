@@ -51,8 +51,8 @@ Public Class ForOutLine
     Public Shared Function GetLeftArmSide(ByVal OutSec As OutSectionData) As PLine
         Dim Dx As Double, pLine As PLine, TrueX As Double
         Dim TopPLine As PLine
-        ' Returns Nothing when the arm length is below 0.001. GetTrueTopLine allows for this, but
-        ' the low-line and corner functions read this result without checking.
+        ' Returns Nothing when the arm length is below 0.001. GetTrueTopLine, the mid-point and
+        ' low-line functions and the outline allow for this.
         If OutSec.LeftArmLength < 0.001 Then Return Nothing
         pLine = New PLine
         TopPLine = OutSec.TopPLine
@@ -68,7 +68,7 @@ Public Class ForOutLine
             pLine.NewPoint(pLine.PtNum)
             pLine.Pt(0).Pt(0) = TrueX + Math.Abs(Dx)
             pLine.Pt(0).Pt(1) = TopPLine.GetMidYFromX(pLine.Pt(0).Pt(0))
-            pLine.Pt(1).Pt(0) = -OutSec.LeftWidth
+            pLine.Pt(1).Pt(0) = pLine.Pt(0).Pt(0)
             pLine.Pt(1).Pt(1) = pLine.Pt(0).Pt(1) - OutSec.LeftSideDy
             pLine.Pt(2).Pt(0) = -OutSec.LeftWidth + 0
             pLine.Pt(2).Pt(1) = TopPLine.GetMidYFromX(pLine.Pt(2).Pt(0)) - OutSec.LeftH1
@@ -98,7 +98,7 @@ Public Class ForOutLine
     Public Shared Function GetRightArmSide(ByVal OutSec As OutSectionData) As PLine
         Dim Dx As Double, pLine As PLine
         Dim TopPLine As PLine
-        If OutSec.RightD1 < 0.001 Then Return Nothing
+        If OutSec.RightArmLength < 0.001 Then Return Nothing
         pLine = New PLine
         TopPLine = OutSec.TopPLine
         Dx = OutSec.RightsideDx
@@ -108,7 +108,7 @@ Public Class ForOutLine
             pLine.NewPoint(pLine.PtNum)
             pLine.Pt(0).Pt(0) = OutSec.RightWidth - Math.Abs(Dx)
             pLine.Pt(0).Pt(1) = TopPLine.GetMidYFromX(pLine.Pt(0).Pt(0))
-            pLine.Pt(1).Pt(0) = OutSec.RightWidth
+            pLine.Pt(1).Pt(0) = pLine.Pt(0).Pt(0)
             pLine.Pt(1).Pt(1) = pLine.Pt(0).Pt(1) - OutSec.RightsideDy
             pLine.Pt(2).Pt(0) = OutSec.RightWidth
             pLine.Pt(2).Pt(1) = TopPLine.GetMidYFromX(pLine.Pt(2).Pt(0)) - OutSec.RightH1
@@ -228,7 +228,7 @@ Public Class ForOutLine
         Dim aLine As Line
         Dim tempPLine As PLine
         Dim trueX As Double
-        If OutSec.RightArmLength < 0.001 Then Return Nothing
+        If OutSec.RightLastLength < 0.001 Then Return Nothing
         aLine = New Line
         tempPLine = OutSec.TopPLine
         trueX = +OutSec.RightLastLength
@@ -250,6 +250,9 @@ Public Class ForOutLine
             Pt(0) = -OutSec.LeftWidth + OutSec.LeftD2
 
             Pt(1) = tempPLine.GetMidYFromX(Pt(0)) - OutSec.LeftH2
+        ElseIf OutSec.LeftArmLength < 0.001 Then
+            ' With no arm side there is no mid point either.
+            Pt = Nothing
         Else
 
             Pt = CType(GetLeftArmSide(OutSec).Pt2.Clone(), Double())
@@ -264,6 +267,8 @@ Public Class ForOutLine
         If OutSec.RightD1 - OutSec.RightD2 > 0.001 Then
             Pt(0) = OutSec.RightWidth - OutSec.RightD2
             Pt(1) = tempPLine.GetMidYFromX(Pt(0)) - OutSec.RightH2
+        ElseIf OutSec.RightArmLength < 0.001 Then
+            Pt = Nothing
         Else
             Pt = CType(GetRightArmSide(OutSec).Pt2.Clone(), Double())
         End If
@@ -305,9 +310,11 @@ Public Class ForOutLine
         pt.NewPts(pt.Num)
         Dim i As Integer
         i = 0
-        ' The outline starts at the last, lowest point of the arm edge.
-        pt.Pt(i).Pt = CType(BigSide.Pt(UBound(BigSide.Pt)).Pt.Clone, Double())
-        i = i + 1
+        ' The outline starts at the last, lowest point of the arm edge, where there is one.
+        If Not BigSide Is Nothing Then
+            pt.Pt(i).Pt = CType(BigSide.Pt(UBound(BigSide.Pt)).Pt.Clone, Double())
+            i = i + 1
+        End If
         ' The hole is inserted only when both its diameter and its offset from the edge exceed
         ' 0.01. Otherwise the outline goes straight from the edge bottom to the mid point.
         If HoleRadius > 0.01 And OutSec.LeftHalfHoleToSideX > 0.01 Then
@@ -387,8 +394,10 @@ Public Class ForOutLine
             pt.Pt(i).Pt = CType(BigArm41.Clone, Double())
             i = i + 1
         End If
-        pt.Pt(i).Pt = BigSide.Pt2
-        i = i + 1
+        If Not BigSide Is Nothing Then
+            pt.Pt(i).Pt = BigSide.Pt2
+            i = i + 1
+        End If
 
         pt.Num = i
         pt.NewPts(pt.Num)
@@ -431,10 +440,12 @@ Public Class ForOutLine
         LeftArmLine.PtNum = 3
         LeftArmLine.NewPoint()
         i = 0
-        ' Needs the arm side to exist. When the arm length is below 0.001, GetLeftArmSide returns
-        ' Nothing.
-        LeftArmLine.Pt(i).Pt = CType(BigSide.Pt(UBound(BigSide.Pt)).Pt.Clone, Double())
-        i = i + 1
+        ' When the arm length is below 0.001, GetLeftArmSide returns Nothing and the line starts
+        ' at the next point.
+        If Not BigSide Is Nothing Then
+            LeftArmLine.Pt(i).Pt = CType(BigSide.Pt(UBound(BigSide.Pt)).Pt.Clone, Double())
+            i = i + 1
+        End If
         If Not bigarmpt4 Is Nothing Then
             LeftArmLine.Pt(i).Pt = CType(bigarmpt4.Clone, Double())
             i = i + 1
@@ -459,8 +470,10 @@ Public Class ForOutLine
         LeftArmLine.PtNum = 3
         LeftArmLine.NewPoint()
         i = 0
-        LeftArmLine.Pt(i).Pt = CType(BigSide.Pt(UBound(BigSide.Pt)).Pt.Clone, Double())
-        i = i + 1
+        If Not BigSide Is Nothing Then
+            LeftArmLine.Pt(i).Pt = CType(BigSide.Pt(UBound(BigSide.Pt)).Pt.Clone, Double())
+            i = i + 1
+        End If
         If Not bigarmpt4 Is Nothing Then
             LeftArmLine.Pt(i).Pt = CType(bigarmpt4.Clone, Double())
             i = i + 1
@@ -642,5 +655,6 @@ Public Class GridData
         Next
 
         FileClose(4)
+        If Err.Number <> 0 Then MsgBox(FileName & " 隔板数据保存失败：" & Err.Description)
     End Sub
 End Class

@@ -139,6 +139,7 @@ Public Class 箱梁横断面
         '得到当前工作目录下所有的相同类型，目录名前面的文件列表(如所有以"20"开头的文件或文件夹名列表)，放在一个一维数组中
         Dim i As Integer
         Dim DirStr() As String
+        Dim Dir As String = FileDir
         ' Section folders are kept under ItemPath; the folder is created if missing so that the
         ' listing below always has a folder to read.
         Dim secDir As String = ItemPath & "\箱梁截面\"
@@ -148,12 +149,12 @@ Public Class 箱梁横断面
         DirStr = Files.GetDirString(secDir)
         ComboBoxDir.Items.Clear()
         ' If no list comes back, the combo is left empty and FileDir keeps its old text; otherwise
-        ' the first folder is selected.
+        ' the chosen folder stays chosen, and the first folder is selected when it is not listed.
         If DirStr Is Nothing Then Exit Sub
         For i = 0 To UBound(DirStr)
             ComboBoxDir.Items.Add(DirStr(i))
         Next
-        ComboBoxDir.Text = ComboBoxDir.Items(0)
+        ComboBoxDir.Text = If(ComboBoxDir.Items.Contains(Dir), Dir, ComboBoxDir.Items(0))
     End Sub
 
     Private Sub Button7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
@@ -198,8 +199,17 @@ Public Class 箱梁横断面
             MsgBox("截面文件名无效，截面文件没有保存！")
             Exit Sub
         End If
-        ' From here a failing step does not stop Save: a cell that cannot be assigned is skipped
-        ' and the next row is read, and errors from Write and GetFileDir are passed over too.
+        ' A blank cell is saved as 0; any other text must be a number.
+        Dim lRow, lCol As Integer
+        For lRow = 0 To 20
+            For lCol = 1 To 2
+                If Trim(DataGridView4.Rows(lRow).Cells(lCol).Value & "") <> "" And Not IsNumeric(DataGridView4.Rows(lRow).Cells(lCol).Value) Then
+                    MsgBox(DataGridView4.Rows(lRow).Cells(0).Value & "输入错误，截面文件没有保存！")
+                    Exit Sub
+                End If
+            Next
+        Next
+        ' From here a failing step does not stop Save; Write reports its own failure.
         On Error Resume Next
         OutSection = New OutSectionData(ItemPath, FileDir, OutSecID)
         With OutSection
@@ -259,8 +269,7 @@ Public Class 箱梁横断面
             End If
         End With
         OutSection.Write()
-        ' This reloads the folder list and sets ComboBoxDir back to its first entry, so FileDir
-        ' after a save can differ from the folder just written to.
+        ' This reloads the folder list; the folder just written to stays chosen.
         GetFileDir()
 
     End Sub

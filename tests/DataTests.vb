@@ -16,6 +16,9 @@ Public Class DataTests
             Assert.Equal(New Double() {0.2, 0.2}, R.PadStoneRH)
             Assert.Equal(New Double() {0.5, 20, 39.5}, R.GetSupportCenterX())
             Assert.Equal(2.0, R.MaxBeamH)
+            ' Saving again keeps the girder's length.
+            R.Write()
+            Assert.Equal(New Double() {0.5, 20, 39.5}, R.GetSupportCenterX())
         End Using
     End Sub
 

@@ -43,12 +43,18 @@ Public Class InnerDialogTests
     End Sub
 
     <Theory>
-    <InlineData("", 1)>
-    <InlineData("N2", -1)>
-    Public Sub MissingNameOrBoxCountGivesItsMessage(ByVal Name As String, ByVal Boxes As Integer)
+    <InlineData("", 1, Nothing, "0.3", "0.6")>
+    <InlineData("N2", -1, Nothing, "0.3", "0.6")>
+    <InlineData("N2", 2, "6", "0.3", "0.6")>
+    <InlineData("N2", 2, Nothing, "0.3m", "0.6")>
+    <InlineData("N2", 2, Nothing, "0.3", "x")>
+    Public Sub BadInputOnlyGivesItsMessage(ByVal Name As String, ByVal Boxes As Integer, ByVal Typed As String, ByVal Bdx As String, ByVal Cell As String)
         Using P As New Project(), F As New 箱梁内腔(P.ItemPath)
             F.Show()
             F.ComboBoxNum.SelectedIndex = Boxes
+            If Typed IsNot Nothing Then F.ComboBoxNum.Text = Typed
+            F.TextBdx.Text = Bdx
+            If F.DataGridView1.Rows.Count > 0 Then F.DataGridView1.Rows(0).Cells(1).Value = Cell
             F.InFile.Text = Name
             Assert.Equal(1, Answering(Sub() F.ButtonSaveInFile.PerformClick()))
             Assert.Empty(Directory.GetFiles(Path.Combine(P.Root, "共用", "梁", "B1_截面")))

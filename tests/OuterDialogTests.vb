@@ -56,13 +56,15 @@ Public Class OuterDialogTests
     End Sub
 
     <Theory>
-    <InlineData("", "0.02,-0.02", "6,6")>
-    <InlineData("S2", "0.02,-0.02", "6")>
-    <InlineData("S2", "0.02,x", "6,6")>
-    Public Sub BadInputOnlyGivesItsMessage(ByVal Name As String, ByVal Slopes As String, ByVal Lengths As String)
+    <InlineData("", "0.02,-0.02", "6,6", "6")>
+    <InlineData("S2", "0.02,-0.02", "6", "6")>
+    <InlineData("S2", "0.02,x", "6,6", "6")>
+    <InlineData("S2", "0.02,-0.02", "6,6", "6m")>
+    Public Sub BadInputOnlyGivesItsMessage(ByVal Name As String, ByVal Slopes As String, ByVal Lengths As String, ByVal Width As String)
         Using P As New Project(), F As New 箱梁横断面(P.ItemPath)
             F.Show()
             Type(F, Name, Slopes, Lengths)
+            F.DataGridView4.Rows(0).Cells(1).Value = Width
             Assert.Equal(1, Answering(Sub() F.ButtonSaveOutFile.PerformClick()))
             Assert.Empty(Directory.GetFiles(Path.Combine(P.Root, "共用", "梁", "B1_截面")))
         End Using

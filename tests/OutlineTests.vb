@@ -41,14 +41,18 @@ Public Class OutlineTests
     Public Sub ArmEdgesAreStraightConcaveOrConvex()
         Using P As New Project()
             Dim Concave As SecOutLine = Outline(P, "LeftSideDx", 0.3, "LeftSideDy", 0.1)
-            ' The concave tip cuts the corner as the right one does: across to the edge, then down.
-            Assert.Equal({"-5.7,-0.114", "-6,-0.214", "-6,-0.32"}, Pts(Concave.LeftArmSide))
+            ' The concave edge steps down under its first point, then runs out to the tip's foot.
+            Assert.Equal({"-5.7,-0.114", "-5.7,-0.214", "-6,-0.32"}, Pts(Concave.LeftArmSide))
             Dim Convex As SecOutLine = Outline(P, "LeftSideDx", -0.3, "LeftSideDy", 0.1)
             Assert.Equal({"-5.7,-0.114", "-5.7,-0.214", "-6,-0.214", "-6,-0.32"}, Pts(Convex.LeftArmSide))
             ' With a one-way slope the right edge is as deep as the deck line at its own end.
             Dim OneWay As SecOutLine = Outline(P, "RightsideDx", 0.3, "RightsideDy", 0.1, "iInputed", "0.02", "ixInputed", "12")
-            Assert.Equal({"5.7,0.114", "6,0.014", "6,-0.08"}, Pts(OneWay.RightArmSide))
+            Assert.Equal({"5.7,0.114", "5.7,0.014", "6,-0.08"}, Pts(OneWay.RightArmSide))
             Assert.Contains("6,-0.08", Pts(OneWay.OutPLine))
+            ' With no arms the webs rise to the deck ends.
+            Dim NoArms As SecOutLine = Outline(P, "LeftD1", 0.0, "RightD1", 0.0)
+            Assert.Equal({"6,-0.12", "0,0", "-6,-0.12", "-6,-0.62", "-5.724,-2", "5.724,-2", "6,-0.62", "6,-0.12"}, Pts(NoArms.OutPLine))
+            Assert.Equal(6.0, New ForOutLine().GetRightLastArmSide(NoArms.OutSec).Pt1(0))
         End Using
     End Sub
 

@@ -58,7 +58,7 @@ Public Class PropertyTests
         C50.fk = 50
         Dim Strong As ShrinkCreep = SecProperty.GetShrinkCreep(Sec, 80, C50)
         Assert.Equal(1.01856149, Strong.GetFai(1028, 28), 6)
-        Assert.Equal(0.0000228334, Strong.GetKcs(100, 0), 9)
+        Assert.Equal(0.0000437731, Strong.GetKcs(100, 0), 9)
     End Sub
 
     <Fact>

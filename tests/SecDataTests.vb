@@ -24,6 +24,8 @@ Public Class SecDataTests
             Dim Corners As CornerPt = R.GetSecPts(R.MainSec)(1)
             Assert.Equal({-1.0, 1.0, 0.5, 1.5}, {Corners.Pt(0).Pt(0), Corners.Pt(1).Pt(0), Corners.Pt(2).Pt(0), Corners.Pt(2).Pt(1)})
             Assert.Equal(0.3, R.GetSecPts(R.AddSec)(0).Pt(1).Pt(0) + 1, 9)
+            ' Another section's group files in the same folder are not this section's.
+            Call New SecData(P.ItemPath, "B1", "M9").WriteSec(Add, True)
             Assert.Equal(5, R.GetFiles().Length)
             Assert.All(R.GetFiles().Skip(2), Sub(f) Assert.True(File.Exists(f)))
 

@@ -24,6 +24,7 @@ Public Class SectionDataTests
         Using P As New Project()
             Dim Missing As New OutSectionData(P.ItemPath, "B1", "S9")
             Assert.Equal(1, Answering(Sub() Missing.Input()))
+            Assert.Equal(-1000.0, Missing.GetTopY())
             Dim Steep As OutSectionData = P.Outer()
             Steep.iInputed = "0.2,-0.02"
             Dim R As OutSectionData = Nothing
@@ -47,11 +48,11 @@ Public Class SectionDataTests
     <Fact>
     Public Sub MidSlopesFollowTheWidthRatios()
         Dim O As New OutSectionData
-        Assert.Equal(0.02, O.GetMidTopi({0, 0.02, -0.02}, {0, 6, 12}, 3))
+        ' A break point takes the slope of the piece that ends there.
+        Assert.Equal({0.02, 0.02, -0.02}, {3, 6, 12}.Select(Function(x) O.GetMidTopi({0, 0.02, -0.02}, {0, 6, 12}, x)))
         Dim Midi() As Double = Nothing, MidXi() As Double = Nothing
         O.GetMidTopi(0, {0, 0.02, -0.02}, {0, 6, 12}, 20, {0, 0.02, -0.02}, {0, 3, 12}, 10, 12, Midi, MidXi)
-        Assert.Equal(-0.01, Midi(1), 9)
-        Assert.Equal(0.01, Midi(3), 9)
+        Assert.Equal({0.0, -0.02, 0.02}, {Midi(1), Midi(2), Midi(3)}.Select(Function(v) Math.Round(v, 9)))
         Assert.Equal(New Double() {0, 6, 12, 3}, MidXi.Take(4))
     End Sub
 
@@ -96,19 +97,52 @@ Public Class SectionDataTests
     End Sub
 
     <Fact>
+    Public Sub FilesThatCannotBeWrittenOrReadGiveTheirMessages()
+        Using P As New Project()
+            Dim Nowhere As String = P.ItemPath & "无/"
+            Assert.Equal(7, Answering(Sub()
+                                          Call New OutSectionData(Nowhere, "B1", "S1").Write()
+                                          Call New DeckData(Nowhere, "B1", "N1").Write()
+                                          Call New WebData(Nowhere, "B1", "N1").Write()
+                                          Call New GridData(Nowhere, "B1", "G1").Write()
+                                          Call New WidthData(Nowhere, "B1", "3").Write()
+                                          Call New Holes(Nowhere, "B1").WriteData()
+                                          Call New SecData(Nowhere, "B1", "M1").WriteSec(New SecData.SectionData, True)
+                                      End Sub))
+            P.WriteInner("N1", 2, 0.3, 0.25, {0.5, 0.4, 0.5})
+            Dim Deck As New DeckData(P.ItemPath, "B1", "N1"), Web As New WebData(P.ItemPath, "B1", "N1")
+            For Each Name As String In {Deck.FileName, Web.FileName}
+                File.WriteAllBytes(Name, File.ReadAllBytes(Name).Take(40).ToArray())
+            Next
+            Assert.Equal(2, Answering(Sub()
+                                          Deck.Input()
+                                          Web.Input()
+                                      End Sub))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WidthDataRoundTripsWithItsTotals()
         Using P As New Project()
             Dim W As New WidthData(P.ItemPath, "B1", "3") With {.Count = 2, .tB0 = {1, 1}, .tBmL = {0.2, 0.3}, .tBmR = {0.1, 0.1},
                 .dB0 = {2, 2}, .dBmL = {0, 0}, .dBmR = {0.5, 0}}
             W.Write()
             Dim R As New WidthData(P.ItemPath, "B1", "3")
-            R.Input()
+            ' The file keeps numbers, not text in the writer's currency format.
+            Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Try
+                R.Input()
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = Culture
+            End Try
             Assert.Equal({2.7, 4.5}, {Math.Round(R.TopWidth, 9), Math.Round(R.LowWidth, 9)})
             Assert.True(WidthData.TheSame(R.Copy(), R))
             Dim C As WidthData = R.Copy()
             C.tB0(0) = 5 : C.tBmR(0) = 5 : C.dBmR(0) = 5
             Assert.Equal({1.0, 0.1, 0.5}, {R.tB0(0), R.tBmR(0), R.dBmR(0)})
             Assert.False(WidthData.TheSame(C, R))
+            Assert.False(WidthData.TheSame(New WidthData With {.TopWidth = 2, .LowWidth = 4}, New WidthData With {.TopWidth = 2, .LowWidth = 5}))
         End Using
     End Sub
 End Class
