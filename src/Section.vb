@@ -1,5 +1,4 @@
 Imports Maths.Array
-Imports Maths.Findping
 Imports System.Math
 Public Class Section
     Public Structure InSectionGroup

@@ -1,6 +1,3 @@
-Imports Material.CMaterials
-Imports Geometry.CGeometry
-
 ''' <summary>
 ''' Both depth-input group boxes share identical bounds on the first tab.
 ''' </summary>
