@@ -464,7 +464,7 @@ Public Class Data
     Public Function GetPierString(ByVal StartPierIndex As String) As String()
         Dim i As Integer
         On Error Resume Next
-        Dim [Cstr] As String, numstr As String, PierStartNum As Integer, CNum As Integer, CstrNum As String
+        Dim OneChar As String, numstr As String, PierStartNum As Integer, CNum As Integer, CstrNum As String
         Dim TempPierQ As String
         Dim TempQValue As String
 
@@ -484,11 +484,11 @@ begin1:
         ' Character codes 48 to 57 are the digits 0 to 9. Non-digits build the prefix and digits
         ' build the start number, wherever they occur. For example "P3" gives P3, P4, and so on.
         For i = 1 To Len(StartPierIndex)
-            [Cstr] = Mid(StartPierIndex, i, 1)
-            If Asc([Cstr]) < 48 Or Asc([Cstr]) > 57 Then
-                TempPierQ = TempPierQ & [Cstr]
-            ElseIf Asc([Cstr]) >= 48 And Asc([Cstr]) <= 57 Then
-                numstr = numstr & [Cstr]
+            OneChar = Mid(StartPierIndex, i, 1)
+            If Asc(OneChar) < 48 Or Asc(OneChar) > 57 Then
+                TempPierQ = TempPierQ & OneChar
+            ElseIf Asc(OneChar) >= 48 And Asc(OneChar) <= 57 Then
+                numstr = numstr & OneChar
             End If
         Next i
 

@@ -278,26 +278,26 @@ Public Class ForOutLine
             ByVal LeftTopR As Double) As CornerPt
         Dim LeftArmCenterPt(2) As Double
         Dim BigArm As PLine = GetLeftArmLowPLine(OutSec)
-        Dim HoleRadius As Double = OutSec.LeftHalfHoleDiameter
+        Dim HoleDiameter As Double = OutSec.LeftHalfHoleDiameter
         LeftArmCenterPt = GetLeftArmLowArcCenter(OutSec)
         Dim BigArm4 As Double()
         Dim pt As CornerPt
 
         ' The two hole ends are sampled on the underside at the centre x plus or minus the radius.
         ' They are then passed to PointAtLine with that radius and the centre.
-        BigArm4 = BigArm.GetMidPointFromX(LeftArmCenterPt(0) - HoleRadius / 2)
+        BigArm4 = BigArm.GetMidPointFromX(LeftArmCenterPt(0) - HoleDiameter / 2)
         Dim BigArm41 As Double()
-        BigArm41 = BigArm.GetMidPointFromX(LeftArmCenterPt(0) + HoleRadius / 2)
+        BigArm41 = BigArm.GetMidPointFromX(LeftArmCenterPt(0) + HoleDiameter / 2)
         Dim BigArm2 As Double()
         Dim BigArm3 As Double()
         Dim BigSide As PLine
         Dim MidBottom As Double()
         Dim LeftTopCorner As Double()
 
-        BigArm4 = Maths.Geometry.PointAtLine(HoleRadius / 2, LeftArmCenterPt, BigArm4)
-        BigArm41 = Maths.Geometry.PointAtLine(HoleRadius / 2, LeftArmCenterPt, BigArm41)
-        BigArm2 = Maths.Geometry.RightPoint(LeftArmCenterPt, BigArm4, HoleRadius / 2)
-        BigArm3 = Maths.Geometry.LeftPoint(LeftArmCenterPt, BigArm41, HoleRadius / 2)
+        BigArm4 = Maths.Geometry.PointAtLine(HoleDiameter / 2, LeftArmCenterPt, BigArm4)
+        BigArm41 = Maths.Geometry.PointAtLine(HoleDiameter / 2, LeftArmCenterPt, BigArm41)
+        BigArm2 = Maths.Geometry.RightPoint(LeftArmCenterPt, BigArm4, HoleDiameter / 2)
+        BigArm3 = Maths.Geometry.LeftPoint(LeftArmCenterPt, BigArm41, HoleDiameter / 2)
 
         BigSide = GetLeftArmSide(OutSec)
         MidBottom = GetLeftArmMidPt(OutSec)
@@ -317,15 +317,15 @@ Public Class ForOutLine
         End If
         ' The hole is inserted only when both its diameter and its offset from the edge exceed
         ' 0.01. Otherwise the outline goes straight from the edge bottom to the mid point.
-        If HoleRadius > 0.01 And OutSec.LeftHalfHoleToSideX > 0.01 Then
+        If HoleDiameter > 0.01 And OutSec.LeftHalfHoleToSideX > 0.01 Then
             pt.Pt(i).Pt = CType(BigArm4.Clone, Double())
             i = i + 1
             pt.Pt(i).Pt = CType(BigArm2.Clone, Double())
             ' For the arc points, DY holds the hole radius, which is half of LeftHalfHoleDiameter.
-            pt.DY(i) = HoleRadius / 2
+            pt.DY(i) = HoleDiameter / 2
             i = i + 1
             pt.Pt(i).Pt = CType(BigArm3.Clone, Double())
-            pt.DY(i) = HoleRadius / 2
+            pt.DY(i) = HoleDiameter / 2
             i = i + 1
             pt.Pt(i).Pt = CType(BigArm41.Clone, Double())
             i = i + 1
@@ -346,22 +346,22 @@ Public Class ForOutLine
     Public Shared Function GetRightArmLowPts(ByVal OutSec As OutSectionData, _
            ByVal RightTopR As Double) As CornerPt
         Dim BigArm As PLine = GetRightArmLowPLine(OutSec)
-        Dim HoleRadius As Double = OutSec.RightHalfHoleDiameter
-        Dim LeftArmCenterPt(2) As Double
-        LeftArmCenterPt = GetRightArmLowArcCenter(OutSec)
+        Dim HoleDiameter As Double = OutSec.RightHalfHoleDiameter
+        Dim RightArmCenterPt(2) As Double
+        RightArmCenterPt = GetRightArmLowArcCenter(OutSec)
         Dim BigArm4 As Double()
-        BigArm4 = BigArm.GetMidPointFromX(LeftArmCenterPt(0) - HoleRadius / 2)
+        BigArm4 = BigArm.GetMidPointFromX(RightArmCenterPt(0) - HoleDiameter / 2)
         Dim BigArm41 As Double()
-        BigArm41 = BigArm.GetMidPointFromX(LeftArmCenterPt(0) + HoleRadius / 2)
+        BigArm41 = BigArm.GetMidPointFromX(RightArmCenterPt(0) + HoleDiameter / 2)
         Dim BigArm2 As Double()
         Dim BigArm3 As Double()
         Dim BigSide As PLine
         Dim RightBottom As Double()
         Dim RightTopCorner As Double()
-        BigArm4 = Maths.Geometry.PointAtLine(HoleRadius / 2, LeftArmCenterPt, BigArm4)
-        BigArm41 = Maths.Geometry.PointAtLine(HoleRadius / 2, LeftArmCenterPt, BigArm41)
-        BigArm2 = Maths.Geometry.RightPoint(LeftArmCenterPt, BigArm4, HoleRadius / 2)
-        BigArm3 = Maths.Geometry.LeftPoint(LeftArmCenterPt, BigArm41, HoleRadius / 2)
+        BigArm4 = Maths.Geometry.PointAtLine(HoleDiameter / 2, RightArmCenterPt, BigArm4)
+        BigArm41 = Maths.Geometry.PointAtLine(HoleDiameter / 2, RightArmCenterPt, BigArm41)
+        BigArm2 = Maths.Geometry.RightPoint(RightArmCenterPt, BigArm4, HoleDiameter / 2)
+        BigArm3 = Maths.Geometry.LeftPoint(RightArmCenterPt, BigArm41, HoleDiameter / 2)
 
         BigSide = GetRightArmSide(OutSec)
         RightBottom = GetRightArmMidPt(OutSec)
@@ -379,16 +379,16 @@ Public Class ForOutLine
             pt.Pt(i).Pt = CType(RightBottom.Clone, Double())
             i = i + 1
         End If
-        If HoleRadius > 0.01 And OutSec.RightHalfHoleToSideX > 0.01 Then
+        If HoleDiameter > 0.01 And OutSec.RightHalfHoleToSideX > 0.01 Then
             pt.Pt(i).Pt = CType(BigArm4.Clone, Double())
             i = i + 1
             pt.Pt(i).Pt = CType(BigArm2.Clone, Double())
             pt.DX(i) = 0
-            pt.DY(i) = HoleRadius / 2
+            pt.DY(i) = HoleDiameter / 2
             i = i + 1
             pt.Pt(i).Pt = CType(BigArm3.Clone, Double())
             pt.DX(i) = 0
-            pt.DY(i) = HoleRadius / 2
+            pt.DY(i) = HoleDiameter / 2
             i = i + 1
 
             pt.Pt(i).Pt = CType(BigArm41.Clone, Double())
@@ -460,29 +460,29 @@ Public Class ForOutLine
     Public Shared Function GetRightArmLowPLine(ByVal OutSec As OutSectionData) As PLine
         Dim BigSide As PLine
         Dim bigarmpt4 As Double()
-        Dim LeftTopCorner As Double()
-        Dim LeftArmLine As PLine
+        Dim RightTopCorner As Double()
+        Dim RightArmLine As PLine
         Dim i As Integer
         BigSide = GetRightArmSide(OutSec)
         bigarmpt4 = GetRightArmMidPt(OutSec)
-        LeftTopCorner = GetRightTopCornerPt(OutSec)
-        LeftArmLine = New PLine
-        LeftArmLine.PtNum = 3
-        LeftArmLine.NewPoint()
+        RightTopCorner = GetRightTopCornerPt(OutSec)
+        RightArmLine = New PLine
+        RightArmLine.PtNum = 3
+        RightArmLine.NewPoint()
         i = 0
         If Not BigSide Is Nothing Then
-            LeftArmLine.Pt(i).Pt = CType(BigSide.Pt(UBound(BigSide.Pt)).Pt.Clone, Double())
+            RightArmLine.Pt(i).Pt = CType(BigSide.Pt(UBound(BigSide.Pt)).Pt.Clone, Double())
             i = i + 1
         End If
         If Not bigarmpt4 Is Nothing Then
-            LeftArmLine.Pt(i).Pt = CType(bigarmpt4.Clone, Double())
+            RightArmLine.Pt(i).Pt = CType(bigarmpt4.Clone, Double())
             i = i + 1
         End If
-        LeftArmLine.Pt(i).Pt = CType(LeftTopCorner.Clone, Double())
+        RightArmLine.Pt(i).Pt = CType(RightTopCorner.Clone, Double())
         i = i + 1
-        LeftArmLine.PtNum = i
-        LeftArmLine.NewPoint()
-        GetRightArmLowPLine = LeftArmLine
+        RightArmLine.PtNum = i
+        RightArmLine.NewPoint()
+        GetRightArmLowPLine = RightArmLine
     End Function
 End Class
 Public Class GridData

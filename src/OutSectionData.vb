@@ -554,22 +554,22 @@ Public Class OutSectionData
         Dim pa1, pa2 As Double
         Dim BottomPt As Double()
         Dim StartPt As Double()
-        Dim Length As Double
-        Dim EndPt As Double()
-        Dim angle As Double
+        Dim BottomSlope As Double
+        Dim BottomLinePt As Double()
+        Dim WebSlope As Double
         StartPt = Me.GetLeftWebTopPt()
         ' pa1 is 90 degrees. With |Lefti1| = 0.02 the web slope is tan(90° + 0.02 rad), about -50;
         ' the right side uses 90° minus the angle and gets about +50. A zero slope gives a
         ' near-vertical web.
         pa1 = 2 * Math.Atan(1)
         pa2 = Math.Atan(Math.Abs(Me.Lefti1))
-        angle = Math.Tan(pa1 + pa2 + 0.00000000000000000001)
-        ReDim EndPt(2)
-        EndPt(0) = 0
+        WebSlope = Math.Tan(pa1 + pa2 + 0.00000000000000000001)
+        ReDim BottomLinePt(2)
+        BottomLinePt(0) = 0
         ' The bottom line is placed through x = 0 at -|BeamH|, so the sign of BeamH is ignored.
-        EndPt(1) = -Math.Abs(BeamH)
-        Length = Me.Lefti2
-        BottomPt = Cross.GetIntersection(StartPt, angle, EndPt, Length)
+        BottomLinePt(1) = -Math.Abs(BeamH)
+        BottomSlope = Me.Lefti2
+        BottomPt = Cross.GetIntersection(StartPt, WebSlope, BottomLinePt, BottomSlope)
         Return BottomPt
     End Function
 
@@ -577,18 +577,18 @@ Public Class OutSectionData
         Dim pa1, pa2 As Double
         Dim BottomPt As Double()
         Dim StartPt As Double()
-        Dim Length As Double
-        Dim EndPt As Double()
-        Dim angle As Double
+        Dim BottomSlope As Double
+        Dim BottomLinePt As Double()
+        Dim WebSlope As Double
         StartPt = Me.GetRightWebTopPt()
         pa1 = 2 * Math.Atan(1)
         pa2 = Math.Atan(Math.Abs(Me.Righti1))
-        angle = Math.Tan(pa1 - pa2 + 0.00000000000000000001)
-        ReDim EndPt(2)
-        EndPt(0) = 0
-        EndPt(1) = -Math.Abs(BeamH)
-        Length = Me.Righti2
-        BottomPt = Cross.GetIntersection(StartPt, angle, EndPt, Length)
+        WebSlope = Math.Tan(pa1 - pa2 + 0.00000000000000000001)
+        ReDim BottomLinePt(2)
+        BottomLinePt(0) = 0
+        BottomLinePt(1) = -Math.Abs(BeamH)
+        BottomSlope = Me.Righti2
+        BottomPt = Cross.GetIntersection(StartPt, WebSlope, BottomLinePt, BottomSlope)
         Return BottomPt
     End Function
 

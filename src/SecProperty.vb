@@ -108,9 +108,9 @@ Public Class SecProperty
         Dim J0 As Integer
         Dim YawM As Double
         Dim XawM As Double
-        Dim JX0 As Integer
+        Dim PosCount As Integer
         Dim FSign As Integer
-        Dim I1 As Integer
+        Dim NegCount As Integer
         ' Each list holds at most 3001 trapezoids. More raises an index error.
         Dim TzPos(3000) As Trapezoid
         Dim TzNegative(3000) As Trapezoid
@@ -130,27 +130,27 @@ Public Class SecProperty
                 For J0 = 0 To UBound(Secs(I0).Trapezoids)
                     ' Any Sign other than 0 or 1 puts the part's trapezoids in the negative list.
                     If FSign = 1 Then
-                        TzPos(JX0) = Secs(I0).Trapezoids(J0)
-                        TzPos(JX0).Negative = False
-                        JX0 += 1
+                        TzPos(PosCount) = Secs(I0).Trapezoids(J0)
+                        TzPos(PosCount).Negative = False
+                        PosCount += 1
 
                     Else
-                        TzNegative(I1) = Secs(I0).Trapezoids(J0)
-                        TzNegative(I1).Negative = True
-                        I1 += 1
+                        TzNegative(NegCount) = Secs(I0).Trapezoids(J0)
+                        TzNegative(NegCount).Negative = True
+                        NegCount += 1
                     End If
 
                 Next
             End If
         Next
         ' Empty lists become Nothing before CombineI_Trapezoid.
-        If JX0 > 0 Then
-            ReDim Preserve TzPos(JX0 - 1)
+        If PosCount > 0 Then
+            ReDim Preserve TzPos(PosCount - 1)
         Else
             TzPos = Nothing
         End If
-        If I1 > 0 Then
-            ReDim Preserve TzNegative(I1 - 1)
+        If NegCount > 0 Then
+            ReDim Preserve TzNegative(NegCount - 1)
         Else
             TzNegative = Nothing
         End If

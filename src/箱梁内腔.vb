@@ -304,45 +304,45 @@ Public Class 箱梁内腔
         Dim Str As [String] = RichTextBox1.Text
         ' SourceControl is the control the menu was opened on; the cast fails if that is not a
         ' DataGridView.
-        Dim CurrenctDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
-        FormDll.Edit.DataGridViewPaste(CurrenctDgv, Str, Nothing)
+        Dim CurrentDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
+        FormDll.Edit.DataGridViewPaste(CurrentDgv, Str, Nothing)
     End Sub
 
     Private Sub 删除ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 删除ToolStripMenuItem.Click
-        Dim CurrenctDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
-        FormDll.Edit.DeleteSelectedRows(CurrenctDgv)
+        Dim CurrentDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
+        FormDll.Edit.DeleteSelectedRows(CurrentDgv)
     End Sub
 
     Private Sub 插入一行ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 插入一行ToolStripMenuItem.Click
-        Dim CurrenctDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
-        FormDll.Edit.InsertOneRow(CurrenctDgv, Nothing)
+        Dim CurrentDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
+        FormDll.Edit.InsertOneRow(CurrentDgv, Nothing)
     End Sub
 
     Private Sub 全部复制ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 全部复制ToolStripMenuItem.Click
-        Dim CurrenctDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
-        FormDll.Edit.DataGridViewCopy(CurrenctDgv, True)
+        Dim CurrentDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
+        FormDll.Edit.DataGridViewCopy(CurrentDgv, True)
     End Sub
 
     Private Sub 全部删除ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 全部删除ToolStripMenuItem.Click
-        Dim CurrenctDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
-        FormDll.Edit.Clear(CurrenctDgv)
+        Dim CurrentDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
+        FormDll.Edit.Clear(CurrentDgv)
     End Sub
 
     Private Sub 全部剪切ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 全部剪切ToolStripMenuItem.Click
-        Dim CurrenctDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
+        Dim CurrentDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
         ' Copy must run before Clear, or the clipboard would receive empty cells.
-        FormDll.Edit.DataGridViewCopy(CurrenctDgv, True)
-        FormDll.Edit.Clear(CurrenctDgv)
+        FormDll.Edit.DataGridViewCopy(CurrentDgv, True)
+        FormDll.Edit.Clear(CurrentDgv)
     End Sub
 
     Private Sub 清除当前列ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 清除当前列ToolStripMenuItem.Click
-        Dim CurrenctDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
-        FormDll.Edit.ClearThisColumn(CurrenctDgv)
+        Dim CurrentDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
+        FormDll.Edit.ClearThisColumn(CurrentDgv)
     End Sub
 
     Private Sub 复制当前列ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 复制当前列ToolStripMenuItem.Click
-        Dim CurrenctDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
-        FormDll.Edit.CopyThisColumn(CurrenctDgv, False)
+        Dim CurrentDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
+        FormDll.Edit.CopyThisColumn(CurrentDgv, False)
     End Sub
 
     Private Sub 粘贴当前列ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 粘贴当前列ToolStripMenuItem.Click
@@ -352,7 +352,7 @@ Public Class 箱梁内腔
         RichTextBox1.Text = ""
         RichTextBox1.Paste()
         Dim Str As [String] = RichTextBox1.Text
-        Dim CurrenctDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
-        FormDll.Edit.PasteThisColumn(CurrenctDgv, Str)
+        Dim CurrentDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
+        FormDll.Edit.PasteThisColumn(CurrentDgv, Str)
     End Sub
 End Class

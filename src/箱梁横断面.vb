@@ -191,7 +191,7 @@ Public Class 箱梁横断面
     Private Sub Save()
         '将数据表中的数据保存到文件中
         Dim OutSection As OutSectionData
-        Dim bOK As Boolean
+        Dim SlopeErr As Boolean
         ' Only names that are empty or one to four spaces are rejected here; any other text,
         ' including longer runs of spaces, goes on to be saved.
         If OutFile.Text = Nothing Or OutFile.Text = "" Or OutFile.Text = " " _
@@ -260,10 +260,10 @@ Public Class 箱梁横断面
             ' TopIL when the section is loaded.
             .iInputed = TopI.Text
             .ixInputed = TopIL.Text
-            ' GetTopi parses the raw slope text into Topi and TopXi; bOK comes back True on bad
-            ' input, so True here means failure and the save stops before Write.
-            OutSectionData.GetTopi(.iInputed, .ixInputed, .Topi, .TopXi, bOK)
-            If bOK Then
+            ' GetTopi parses the raw slope text into Topi and TopXi; SlopeErr comes back True on bad
+            ' input, and the save stops before Write.
+            OutSectionData.GetTopi(.iInputed, .ixInputed, .Topi, .TopXi, SlopeErr)
+            If SlopeErr Then
                 MsgBox("顶板横坡或横坡长度输入错误！，截面文件没有保存")
                 Exit Sub
             End If
