@@ -99,10 +99,8 @@ Public Class Data
     Private mNoBeam As Boolean
     ReadOnly Property FileName() As String
         Get
-            Dim aa As String
             ' ItemPath is joined directly, so it must end with a path separator.
-            aa = ItemPath & "共用\梁\" & BeamIndex & "_bms.bin"
-            Return aa
+            Return ItemPath & "共用\梁\" & BeamIndex & "_bms.bin"
         End Get
     End Property
     Public Property NoBeam() As Boolean
@@ -464,9 +462,8 @@ Public Class Data
     Public Function GetPierString(ByVal StartPierIndex As String) As String()
         Dim i As Integer
         On Error Resume Next
-        Dim OneChar As String, numstr As String, PierStartNum As Integer, CNum As Integer, CstrNum As String
+        Dim OneChar As String, numstr As String, PierStartNum As Integer
         Dim TempPierQ As String
-        Dim TempQValue As String
 
         ReDim PierString(SpanNum)
         numstr = ""
@@ -492,14 +489,11 @@ begin1:
             End If
         Next i
 
-        TempQValue = TempPierQ
         PierStartNum = CInt(numstr)
 
         ' One label is made per pier, SpanNum+1 in total.
         For i = 0 To SpanNum
-            CNum = PierStartNum + (i)
-            CstrNum = CStr(CNum)
-            PierString(i) = TempQValue & CstrNum
+            PierString(i) = TempPierQ & CStr(PierStartNum + i)
         Next
 
         Return PierString

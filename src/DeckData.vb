@@ -60,7 +60,7 @@ Public Class DeckData
         FileGet(3, BottomH)
         ' When BoxNum is zero or less, the per-cell arrays are not resized.
         If BoxNum > 0 Then
-            j = CShort(BoxNum - 1)
+            j = BoxNum - 1
             ReDim LTopDX(j), LTopDY(j), LTopDX2(j), LTopDY2(j), LTopH(j), RTopDX(j), RTopDY(j), RTopDX2(j), RTopDY2(j), RTopH(j)
             For i = 0 To BoxNum - 1
                 FileGet(3, LTopDX(i))
@@ -88,10 +88,9 @@ Public Class DeckData
         FilePut(4, BottomDx)
         FilePut(4, BottomDy)
         FilePut(4, BottomH)
-        Dim j, I As Integer
+        Dim I As Integer
         ' The per-cell arrays must hold at least BoxNum entries.
         If BoxNum > 0 Then
-            j = BoxNum - 1
             For I = 0 To BoxNum - 1
                 FilePut(4, LTopDX(I))
                 FilePut(4, LTopDY(I))

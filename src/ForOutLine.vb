@@ -70,7 +70,7 @@ Public Class ForOutLine
             pLine.Pt(0).Pt(1) = TopPLine.GetMidYFromX(pLine.Pt(0).Pt(0))
             pLine.Pt(1).Pt(0) = pLine.Pt(0).Pt(0)
             pLine.Pt(1).Pt(1) = pLine.Pt(0).Pt(1) - OutSec.LeftSideDy
-            pLine.Pt(2).Pt(0) = -OutSec.LeftWidth + 0
+            pLine.Pt(2).Pt(0) = -OutSec.LeftWidth
             pLine.Pt(2).Pt(1) = TopPLine.GetMidYFromX(pLine.Pt(2).Pt(0)) - OutSec.LeftH1
         ElseIf OutSec.LeftSideDx < 0 Then
             pLine.PtNum = 4
@@ -80,16 +80,16 @@ Public Class ForOutLine
             pLine.Pt(0).Pt(1) = TopPLine.GetMidYFromX(pLine.Pt(0).Pt(0))
             pLine.Pt(1).Pt(0) = pLine.Pt(0).Pt(0)
             pLine.Pt(1).Pt(1) = pLine.Pt(0).Pt(1) - OutSec.LeftSideDy
-            pLine.Pt(2).Pt(0) = -OutSec.LeftWidth + 0
+            pLine.Pt(2).Pt(0) = -OutSec.LeftWidth
             pLine.Pt(2).Pt(1) = pLine.Pt(1).Pt(1)
-            pLine.Pt(3).Pt(0) = -OutSec.LeftWidth + 0
+            pLine.Pt(3).Pt(0) = -OutSec.LeftWidth
             pLine.Pt(3).Pt(1) = TopPLine.Pt(0).Pt(1) - OutSec.LeftH1
         Else
             pLine.PtNum = 2
             pLine.NewPoint(pLine.PtNum)
             pLine.Pt(0).Pt(0) = -OutSec.LeftWidth
             pLine.Pt(0).Pt(1) = TopPLine.GetMidYFromX(pLine.Pt(0).Pt(0))
-            pLine.Pt(1).Pt(0) = -OutSec.LeftWidth + 0
+            pLine.Pt(1).Pt(0) = -OutSec.LeftWidth
             pLine.Pt(1).Pt(1) = pLine.Pt(0).Pt(1) - OutSec.LeftH1
         End If
         Return pLine
@@ -122,14 +122,14 @@ Public Class ForOutLine
             pLine.Pt(1).Pt(1) = pLine.Pt(0).Pt(1) - OutSec.RightsideDy
             pLine.Pt(2).Pt(0) = OutSec.RightWidth
             pLine.Pt(2).Pt(1) = pLine.Pt(1).Pt(1)
-            pLine.Pt(3).Pt(0) = OutSec.RightWidth + 0
+            pLine.Pt(3).Pt(0) = OutSec.RightWidth
             pLine.Pt(3).Pt(1) = TopPLine.Pt(TopPLine.PtNum - 1).Pt(1) - OutSec.RightH1
         Else
             pLine.PtNum = 2
             pLine.NewPoint(pLine.PtNum)
             pLine.Pt(0).Pt(0) = OutSec.RightWidth
             pLine.Pt(0).Pt(1) = TopPLine.GetMidYFromX(pLine.Pt(0).Pt(0))
-            pLine.Pt(1).Pt(0) = OutSec.RightWidth + 0
+            pLine.Pt(1).Pt(0) = OutSec.RightWidth
             pLine.Pt(1).Pt(1) = pLine.Pt(0).Pt(1) - OutSec.RightH1
         End If
         Return pLine

@@ -239,7 +239,7 @@ Public Class InSectionSite
         If XK < 0 Then XK = 0
         If XK > Size.SumL Then XK = Size.SumL
         Dim i As Integer, X0, X1 As Double, THL1, THL2, THR1, THR2 As Double
-        Dim THM1, THM2 As Double, J As Integer, Th0 As Double
+        Dim THM1, THM2 As Double, J As Integer
         For i = 0 To UBound(Datas) - 1
             X0 = Datas(i).X0 : X1 = Datas(i + 1).X0
             If XK >= X0 And XK <= X1 Then
@@ -257,8 +257,7 @@ Public Class InSectionSite
                 Next
                 THL2 /= DeckDatas(i + 1).BoxNum : THR2 /= DeckDatas(i + 1).BoxNum
                 THM2 = (THL2 + THR2) / 2
-                Th0 = THM1 + (XK - X0) * (THM2 - THM1) / (X1 - X0 + 0.00000000000000000001)
-                Return Th0
+                Return THM1 + (XK - X0) * (THM2 - THM1) / (X1 - X0 + 0.00000000000000000001)
             End If
         Next
     End Function
@@ -346,14 +345,13 @@ Public Class InSectionSite
         If Datas Is Nothing Then Exit Function
         If XK < 0 Then XK = 0
         If XK > Size.SumL Then XK = Size.SumL - 0.000001
-        Dim i As Integer, X0, X1 As Double, TL1, TR1 As Double, T0 As Double
+        Dim i As Integer, X0, X1 As Double, TL1, TR1 As Double
         For i = 0 To UBound(Datas) - 1
             X0 = Datas(i).X0 : X1 = Datas(i + 1).X0
             If XK >= X0 And XK <= X1 And WebID <= Math.Min(WebDatas(i).BoxNum, WebDatas(i + 1).BoxNum) Then
                 TL1 = WebDatas(i).WebH(WebID)
                 TR1 = WebDatas(i + 1).WebH(WebID)
-                T0 = TL1 + (XK - X0) * (TR1 - TL1) / (X1 - X0 + 0.00000000000000000001)
-                Return T0
+                Return TL1 + (XK - X0) * (TR1 - TL1) / (X1 - X0 + 0.00000000000000000001)
             End If
         Next
     End Function
@@ -361,7 +359,7 @@ Public Class InSectionSite
         If Datas Is Nothing Then Exit Function
         If XK < 0 Then XK = 0
         If XK > Size.SumL Then XK = Size.SumL
-        Dim i As Integer, X0, X1 As Double, TL1, TR1 As Double, T0 As Double
+        Dim i As Integer, X0, X1 As Double, TL1, TR1 As Double
         For i = 0 To UBound(Datas) - 1
             X0 = Datas(i).X0 : X1 = Datas(i + 1).X0
             ' Same rule as GetWebThickness: WebID must fit both neighbouring sections, or the
@@ -369,8 +367,7 @@ Public Class InSectionSite
             If XK >= X0 And XK <= X1 And WebID <= Math.Min(WebDatas(i).BoxNum, WebDatas(i + 1).BoxNum) Then
                 TL1 = WebDatas(i).WebCenterD(WebID)
                 TR1 = WebDatas(i + 1).WebCenterD(WebID)
-                T0 = TL1 + (XK - X0) * (TR1 - TL1) / (X1 - X0 + 0.00000000000000000001)
-                Return T0
+                Return TL1 + (XK - X0) * (TR1 - TL1) / (X1 - X0 + 0.00000000000000000001)
             End If
         Next
     End Function
@@ -415,14 +412,13 @@ Public Class InSectionSite
         If Datas Is Nothing Then Return 0
         If Xk < 0 Then Xk = 0.0001
         If Xk > Size.SumL Then Xk = Size.SumL - 0.0001
-        Dim i As Integer, X0, X1 As Double, TL1, TR1 As Double, T0 As Double
+        Dim i As Integer, X0, X1 As Double, TL1, TR1 As Double
         For i = 0 To UBound(Datas) - 1
             X0 = Datas(i).X0 : X1 = Datas(i + 1).X0
             If Xk >= X0 And Xk <= X1 Then
                 TL1 = DeckDatas(i).BottomDx
                 TR1 = DeckDatas(i + 1).BottomDx
-                T0 = TL1 + (Xk - X0) * (TR1 - TL1) / (X1 - X0 + 0.00000000000000000001)
-                Return T0
+                Return TL1 + (Xk - X0) * (TR1 - TL1) / (X1 - X0 + 0.00000000000000000001)
             End If
         Next
     End Function
@@ -430,7 +426,7 @@ Public Class InSectionSite
         If Datas Is Nothing Then Exit Function
         If Xk < 0 Then Xk = 0
         If Xk > Size.SumL Then Xk = Size.SumL
-        Dim i As Integer, X0, X1 As Double, CL1, CR1 As Double, C0 As Double
+        Dim i As Integer, X0, X1 As Double, CL1, CR1 As Double
         For i = 0 To UBound(Datas) - 1
             X0 = Datas(i).X0 : X1 = Datas(i + 1).X0
             If Xk >= X0 And Xk <= X1 Then
@@ -438,8 +434,7 @@ Public Class InSectionSite
                 ' 0.5, and it is then interpolated.
                 CL1 = (DeckDatas(i).BottomDx ^ 2 + DeckDatas(i).BottomDy ^ 2) ^ 0.5
                 CR1 = (DeckDatas(i + 1).BottomDx ^ 2 + DeckDatas(i + 1).BottomDy ^ 2) ^ 0.5
-                C0 = CL1 + (Xk - X0) * (CR1 - CL1) / (X1 - X0 + 0.00000000000000000001)
-                Return C0
+                Return CL1 + (Xk - X0) * (CR1 - CL1) / (X1 - X0 + 0.00000000000000000001)
             End If
         Next
     End Function

@@ -94,8 +94,7 @@ Public Class OutSectionData
 
     Public ReadOnly Property TopPLine() As PLine
         Get
-            Dim PL As PLine = GetTopLine()
-            Return PL
+            Return GetTopLine()
         End Get
     End Property
 
@@ -115,15 +114,13 @@ Public Class OutSectionData
 
     Public ReadOnly Property LeftL2() As Double
         Get
-            Dim T As Double = LeftD1 - LeftL1 - LeftDx1
-            Return T
+            Return LeftD1 - LeftL1 - LeftDx1
         End Get
     End Property
 
     Public ReadOnly Property LeftL3() As Double
         Get
-            Dim T As Double = LeftDx1
-            Return T
+            Return LeftDx1
         End Get
     End Property
 
@@ -140,29 +137,25 @@ Public Class OutSectionData
 
     Public ReadOnly Property RightL2() As Double
         Get
-            Dim T As Double = RightD1 - RightL1 - RightDx1
-            Return T
+            Return RightD1 - RightL1 - RightDx1
         End Get
     End Property
 
     Public ReadOnly Property RightL3() As Double
         Get
-            Dim T As Double = RightDx1
-            Return T
+            Return RightDx1
         End Get
     End Property
 
     Public ReadOnly Property LeftLastLength() As Double
         Get
-            Dim T As Double = LeftL + LeftD0
-            Return T
+            Return LeftL + LeftD0
         End Get
     End Property
 
     Public ReadOnly Property RightLastLength() As Double
         Get
-            Dim T As Double = RightL + RightD0
-            Return T
+            Return RightL + RightD0
         End Get
     End Property
 
@@ -377,9 +370,7 @@ Public Class OutSectionData
         For i = 1 To UBound(topXi)
             ' A break point takes the slope of the piece that ends there, as GetTopLine does.
             If Xi > topXi(i - 1) And Xi <= topXi(i) Then
-                Dim topi1 As Double
-                topi1 = Topi(i)
-                Return topi1
+                Return Topi(i)
             End If
         Next
     End Function

@@ -37,9 +37,6 @@ Public Class SecGridLine
     '获取加劲肋的倒角多段线
     Private Sub GetGridChamferLine()
         ReDim ChamferLines(UBound(inLine))
-        Dim LoopLength(), LoopHeight() As Double
-        ReDim LoopHeight(10)
-        ReDim LoopLength(10)
         For I As Integer = 0 To UBound(inLine)
             Dim xx, yy, xx1, yy1 As Double
             inLine(I).GetPtLength()
@@ -63,7 +60,6 @@ Public Class SecGridLine
     '获取横向通道形状
     Private Sub GetHoleLine()
         ReDim HoleLines(Grid.HoleNum - 1)
-        Dim TempH As Object = InSec.BeamH
         Dim Num As Integer
         Dim HoleLine As New Geometry.Region
         ' A single Region is refilled for every hole, allowing up to 20 points per hole.
@@ -73,7 +69,7 @@ Public Class SecGridLine
             HoleLine.NewPts(HoleLine.Num)
             ' The hole bottom is measured up from the beam underside at -BeamH. For BeamH 3.0 and
             ' LowHy 0.5, BaseH is -2.5; with Height 1.2 the top edge lies at -1.3.
-            Dim BaseH As Double = -Math.Abs(TempH) + Grid.LowHy(I)
+            Dim BaseH As Double = -Math.Abs(InSec.BeamH) + Grid.LowHy(I)
             '获取通道左右两个点
             If Math.Abs(Grid.HoleTopDx(I)) < 0.001 And Grid.HoleTopDy(I) > 0.001 Then
                 HoleLine.Pt(Num) = New Entity.Point '第一个点

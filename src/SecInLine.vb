@@ -107,14 +107,14 @@ Public Class SecInLine
         PtX = Nothing
         PtY = Nothing
         PtR = Nothing
-        Dim RetLine As New Entity.Line
+        Dim RetLine As Entity.Line
         For I = 0 To BoxNum - 1
             InLines(I) = New Geometry.CornerPt
             ' Room for ten points is the most one cell can need: 3 + 3 on the top chamfers plus 2
             ' + 2 on the bottom ones. Num is cut back to the real count K afterwards, for example
             ' 8 when neither top chamfer has a third point.
             InLines(I).Num = 10 '默认最大个数
-            InLines(I).NewPts(10)
+            InLines(I).NewPts(InLines(I).Num)
             K = 0
 
             ForInLine.GetTopLeftCharmferPts(I, OutSec, InSec, Web, PtX, PtY, PtR) '获取倒角点集合
@@ -166,10 +166,10 @@ Public Class SecInLine
             InLines(I) = InLines(I).ClearPt()
             For J As Integer = 0 To UBound(InLines(I).Pt)
                 ' Rounds coordinates and radii to three decimals, so 2.34567 becomes 2.346.
-                InLines(I).Pt(J).Pt(0) = FormatCurrency(InLines(I).Pt(J).Pt(0), 3, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-                InLines(I).Pt(J).Pt(1) = FormatCurrency(InLines(I).Pt(J).Pt(1), 3, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-                InLines(I).DX(J) = FormatCurrency(InLines(I).DX(J), 3, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
-                InLines(I).DY(J) = FormatCurrency(InLines(I).DY(J), 3, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)
+                InLines(I).Pt(J).Pt(0) = FormatCurrency(InLines(I).Pt(J).Pt(0), 3)
+                InLines(I).Pt(J).Pt(1) = FormatCurrency(InLines(I).Pt(J).Pt(1), 3)
+                InLines(I).DX(J) = FormatCurrency(InLines(I).DX(J), 3)
+                InLines(I).DY(J) = FormatCurrency(InLines(I).DY(J), 3)
             Next
             ' Closed and Hollow mark the outline as a closed void loop.
             InLines(I).Closed = True

@@ -45,10 +45,9 @@ Public Class SecOutLine
     Public Function GetCornerPt() As CornerPt
         Dim OutPt As New CornerPt
         Dim BottomCornerLine As Line
-        OutPt = New CornerPt
         OutPt.Num = 100
         ' The working buffer is sized for 100 points before filling.
-        OutPt.NewPts(100)
+        OutPt.NewPts(OutPt.Num)
 
         Dim N0 As Integer
         '获取状态
@@ -57,19 +56,19 @@ Public Class SecOutLine
         ' The top line is read backwards so the outline continues from its last point toward the
         ' left arm side.
         For i As Integer = TopLine.PtNum - 1 To 0 Step -1
-            OutPt.Pt(N0).Pt = CType(TopLine.Pt(i).Pt.Clone, Object)
+            OutPt.Pt(N0).Pt = TopLine.Pt(i).Pt.Clone
             N0 += 1
         Next
         Dim ArmSide As PLine = ForOutLine.GetLeftArmSide(OutSec)
         ' A section with no arm (arm length below 0.001) has no arm side.
         For i As Integer = 0 To If(ArmSide Is Nothing, -1, ArmSide.PtNum - 1)
-            OutPt.Pt(N0).Pt = CType(ArmSide.Pt(i).Pt.Clone, Object)
+            OutPt.Pt(N0).Pt = ArmSide.Pt(i).Pt.Clone
             N0 += 1
         Next
         Dim ArmLowPt As CornerPt
         ArmLowPt = ForOutLine.GetLeftArmLowPts(OutSec, LeftTopFilletR)
         For i As Integer = 0 To ArmLowPt.Num - 1
-            OutPt.Pt(N0).Pt = CType(ArmLowPt.Pt(i).Pt.Clone, Object)
+            OutPt.Pt(N0).Pt = ArmLowPt.Pt(i).Pt.Clone
             ' DY carries each vertex's fillet radius. Top line and arm side points keep the
             ' default.
             OutPt.DY(N0) = ArmLowPt.DY(i)
@@ -86,13 +85,13 @@ Public Class SecOutLine
         N0 += 1
         ArmLowPt = ForOutLine.GetRightArmLowPts(OutSec, RightTopFilletR)
         For i As Integer = 0 To ArmLowPt.Num - 1
-            OutPt.Pt(N0).Pt = CType(ArmLowPt.Pt(i).Pt.Clone, Object)
+            OutPt.Pt(N0).Pt = ArmLowPt.Pt(i).Pt.Clone
             OutPt.DY(N0) = ArmLowPt.DY(i)
             N0 += 1
         Next
         ArmSide = ForOutLine.GetRightArmSide(OutSec)
         For i As Integer = If(ArmSide Is Nothing, -1, ArmSide.PtNum - 1) To 0 Step -1
-            OutPt.Pt(N0).Pt = CType(ArmSide.Pt(i).Pt.Clone, Object)
+            OutPt.Pt(N0).Pt = ArmSide.Pt(i).Pt.Clone
             N0 += 1
         Next
         ' The last arm side point repeats the first point and is left out; with no right arm side
@@ -214,9 +213,7 @@ Public Class SecOutLine
     ''' </summary>
     Default Public ReadOnly Property TopYi(ByVal ToLeftSideX As Double) As Double
         Get
-            Dim TopLineY As Double
-            TopLineY = TopLine.GetMidYFromX(ToLeftSideX)
-            Return TopLineY
+            Return TopLine.GetMidYFromX(ToLeftSideX)
 
         End Get
 

@@ -290,68 +290,54 @@ Public Class ShrinkCreep
 
     Private ReadOnly Property RH0() As Double
         Get
-            Dim R As Double = 100.0#
-            Return R
+            Return 100.0#
         End Get
     End Property
     Private ReadOnly Property Fcm() As Double
         Get
-            Dim F As Double
             ' For example, fcuk = 50 gives Fcm = 48.
-            F = 0.8 * Fcuk + 8
-            Return F
+            Return 0.8 * Fcuk + 8
         End Get
     End Property
     Private ReadOnly Property Fcm0() As Double
         Get
-            Dim F As Double = 10.0#
-            Return F
+            Return 10.0#
         End Get
     End Property
     Private ReadOnly Property H0() As Double
 
         Get
-            Dim H As Double = 100.0#
-            Return H
+            Return 100.0#
         End Get
     End Property
     Private ReadOnly Property H() As Double
         Get
-            Dim R As Double
             ' For example, SecA = 6 and PerimeterU = 20 give H = 300. Zero perimeter gives
             ' infinity.
-            R = SecA / PerimeterU * 1000.0#
-            Return R
+            Return SecA / PerimeterU * 1000.0#
         End Get
     End Property
     Private ReadOnly Property T1() As Double
         Get
-            Dim R As Double = 1
-            Return R
+            Return 1
         End Get
     End Property
     Private ReadOnly Property FaiRH() As Double
         Get
-            Dim R As Double
             ' For example, RH 80 and H 300 give 1 + 0.2/0.46/3^(1/3), about 1.30.
-            R = 1 + (1 - RH / RH0) / 0.46 / (H / H0) ^ (1.0# / 3.0#)
-            Return R
+            Return 1 + (1 - RH / RH0) / 0.46 / (H / H0) ^ (1.0# / 3.0#)
         End Get
     End Property
     Private ReadOnly Property Bfcm() As Double
         Get
-            Dim R As Double
             ' For example, Fcm 48 gives 5.3/sqrt(4.8), about 2.42.
-            R = 5.3 / (Fcm / Fcm0) ^ 0.5
-            Return R
+            Return 5.3 / (Fcm / Fcm0) ^ 0.5
         End Get
     End Property
     Private ReadOnly Property Bt0(ByVal T0 As Double) As Double
         Get
-            Dim R As Double
             ' For example, t0 = 28 gives about 0.49.
-            R = 1.0# / (0.1 + (T0 / T1) ^ 0.2)
-            Return R
+            Return 1.0# / (0.1 + (T0 / T1) ^ 0.2)
         End Get
     End Property
 
@@ -368,19 +354,19 @@ Public Class ShrinkCreep
         End Get
     End Property
 
-    Private ReadOnly Property Bct_t0(ByVal t As Double, ByVal t0 As Double) As Object
+    Private ReadOnly Property Bct_t0(ByVal t As Double, ByVal t0 As Double) As Double
         Get
             ' t must not be below t0, or the fractional power of a negative base is NaN.
             Return ((t - t0) / T1 / (BH + (t - t0) / T1)) ^ 0.3
         End Get
     End Property
 
-    Private ReadOnly Property Fai0(ByVal t0 As Double) As Object
+    Private ReadOnly Property Fai0(ByVal t0 As Double) As Double
         Get
             Fai0 = FaiRH * Bfcm * Bt0(t0)
             ' Strengths above 32.4 scale the result by sqrt(32.4/Fck).
             If Fck > 32.4 Then
-                Fai0 = Fai0 * ((32.4 / Fck)) ^ 0.5
+                Fai0 = Fai0 * (32.4 / Fck) ^ 0.5
             End If
         End Get
     End Property
@@ -391,17 +377,14 @@ Public Class ShrinkCreep
     ''' </summary>
     Public Function GetKcs(ByVal t As Double, ByVal t0 As Double) As Double
 
-        Dim Kcs As Double
-        Dim K0 As Object
-        K0 = GetKcs0()
+        Dim K0 As Double = GetKcs0()
         If t0 < ts Then
             t0 = ts
         End If
         If t < t0 Then
             t = t0
         End If
-        Kcs = CType(0.001 * K0 * (GetBs(t, ts) - GetBs(t0, ts)), Object)
-        Return Kcs
+        Return 0.001 * K0 * (GetBs(t, ts) - GetBs(t0, ts))
     End Function
 
     ''' <summary>
@@ -415,11 +398,11 @@ Public Class ShrinkCreep
         If t < t0 Then
             t = t0
         End If
-        Return CType(Fai0(t0) * Bct_t0(t, t0), Object)
+        Return Fai0(t0) * Bct_t0(t, t0)
 
     End Function
 
-    Private Function GetKcs0() As Object
+    Private Function GetKcs0() As Double
 
         Dim K As Double
         ' RH is already snapped, so this compares 55 or 80 against 70.
@@ -430,7 +413,7 @@ Public Class ShrinkCreep
         End If
         ' As for creep, strengths above 32.4 scale the strain by sqrt(32.4/Fck).
         If Fck > 32.4 Then
-            K = K * ((32.4 / Fck)) ^ 0.5
+            K = K * (32.4 / Fck) ^ 0.5
         End If
         Return K
 

@@ -268,7 +268,7 @@ Public Class Holes
     Public Sub Input()
         ' If the file cannot be opened or read, the fields keep their previous values.
         On Error Resume Next
-        FileOpen(21, FileName, OpenMode.Binary, , )
+        FileOpen(21, FileName, OpenMode.Binary)
         Seek(21, 1)
         ' The read order must match WriteData field for field, or later values are misread.
         FileGetObject(21, LeftArmHoleX) : FileGetObject(21, RightArmHoleX) : FileGetObject(21, ArmHoleDiameter)
@@ -284,7 +284,7 @@ Public Class Holes
     '写入数据
     Public Sub WriteData()
         On Error Resume Next
-        FileOpen(11, FileName, OpenMode.Binary, , )
+        FileOpen(11, FileName, OpenMode.Binary)
         FilePutObject(11, LeftArmHoleX) : FilePutObject(11, RightArmHoleX) : FilePutObject(11, ArmHoleDiameter)
         FilePutObject(11, WindHoleSite) : FilePutObject(11, WindHoleYSTR) : FilePutObject(11, WindHoleSpace)
         FilePutObject(11, WindHoleDiameter)

@@ -6,12 +6,6 @@ Imports Maths.Geometry
 Public Class ValidWidth
     Public Pf As GraphTable
     Public Ps As GraphTable
-    Dim tB0() As Double
-    Dim tBmL() As Double
-    Dim tBmR() As Double
-    Dim dB0() As Double
-    Dim dBmL() As Double
-    Dim dBmR() As Double
     Structure GraphTable
         Public Count As Integer
         Public bi_Li() As Double
@@ -71,7 +65,6 @@ Public Class ValidWidth
         Dim BiLi As Double
         Dim BiLiP As Double
         Dim S As Double
-        Dim KB As Double
         Dim tBiLi, PsP As Double
         Dim I As Integer
         ' Single span: Ltens is the clear length between supports, and the transition length S

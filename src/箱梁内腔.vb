@@ -288,7 +288,7 @@ Public Class 箱梁内腔
     End Sub
     Private Sub DataGridView1_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         On Error Resume Next
-        Dim ColumnIndex As Integer, RowIndex As Object
+        Dim ColumnIndex As Integer, RowIndex As Integer
         ColumnIndex = DataGridView1.SelectedCells(0).ColumnIndex
         RowIndex = DataGridView1.SelectedCells(0).RowIndex
         Dim Value As String
@@ -301,7 +301,7 @@ Public Class 箱梁内腔
     Private Sub 粘贴ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 粘贴ToolStripMenuItem.Click
         RichTextBox1.Text = ""
         RichTextBox1.Paste()
-        Dim Str As [String] = RichTextBox1.Text
+        Dim Str As String = RichTextBox1.Text
         ' SourceControl is the control the menu was opened on; the cast fails if that is not a
         ' DataGridView.
         Dim CurrentDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
@@ -351,7 +351,7 @@ Public Class 箱梁内腔
         On Error Resume Next
         RichTextBox1.Text = ""
         RichTextBox1.Paste()
-        Dim Str As [String] = RichTextBox1.Text
+        Dim Str As String = RichTextBox1.Text
         Dim CurrentDgv As DataGridView = CType(ContextMenuStrip1.SourceControl, DataGridView)
         FormDll.Edit.PasteThisColumn(CurrentDgv, Str)
     End Sub
