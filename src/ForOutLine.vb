@@ -193,17 +193,16 @@ Public Class ForOutLine
         lPt(0) = 0
         lPt(1) = tempLine.GetMidYFromX(0) - BeamH
         Li2 = OutSec.Lefti2
-        ' 2 * Atan(1) is pi/2, so Tan(pi/2 + Atan|i1|) equals -1/|i1|. The left web slope is the
-        ' reciprocal of the inclination with the sign flipped. For example, Lefti1 = 0.2 gives a
-        ' slope of -5.
-        Li1 = Math.Tan(2 * Math.Atan(1) + Math.Atan(Math.Abs(OutSec.Lefti1)))
+        ' Tan(pi/2 + Atan|i1|) equals -1/|i1|. The left web slope is the reciprocal of the
+        ' inclination with the sign flipped. For example, Lefti1 = 0.2 gives a slope of -5.
+        Li1 = Math.Tan(Math.PI / 2 + Math.Atan(Math.Abs(OutSec.Lefti1)))
         lPt2 = GetLeftTopCornerPt(OutSec)
         Line1.Pt1 = Cross.GetIntersection(lPt2, Li1, lPt, Li2)
 
         ' Tan(pi/2 - Atan|i1|) equals 1/|i1|, the mirror of the left web. For example, Righti1 =
         ' 0.2 gives a slope of +5. Only the magnitude of i1 is used, so its sign has no effect on
         ' either web.
-        Ri1 = Math.Tan(2 * Math.Atan(1) - Math.Atan(Math.Abs(OutSec.Righti1)))
+        Ri1 = Math.Tan(Math.PI / 2 - Math.Atan(Math.Abs(OutSec.Righti1)))
         lPt2 = GetRightTopCornerPt(OutSec)
         Line1.Pt2 = Cross.GetIntersection(lPt2, Ri1, lPt, Li2)
         Return Line1
@@ -555,14 +554,13 @@ Public Class GridData
                 If HoleTopDx(i) > 0.001 And HoleTopDy(i) > 0.001 Then
                     TempArea1 = HoleTopDx(i) * HoleTopDy(i)
                 ElseIf HoleTopDx(i) < 0.001 And HoleTopDy(i) > 0.001 Then
-                    ' 4 * Atan(1) is pi. When Dx is below 0.001 and Dy is above 0.001, the corner
-                    ' term is Dy × pi.
-                    TempArea1 = HoleTopDy(i) * 4 * Math.Atan(1)
+                    ' When Dx is below 0.001 and Dy is above 0.001, the corner term is Dy × pi.
+                    TempArea1 = HoleTopDy(i) * Math.PI
                 End If
                 If HoleLowDx(i) > 0.001 And HoleLowDy(i) > 0.001 Then
                     TempArea2 = HoleLowDx(i) * HoleLowDy(i)
                 ElseIf HoleLowDx(i) < 0.001 And HoleLowDy(i) > 0.001 Then
-                    TempArea2 = HoleLowDy(i) * 4 * Math.Atan(1)
+                    TempArea2 = HoleLowDy(i) * Math.PI
                 End If
                 HoleArea = HoleArea + TempArea - TempArea1 - TempArea2
             Next

@@ -552,7 +552,7 @@ Public Class OutSectionData
         ' pa1 is 90 degrees. With |Lefti1| = 0.02 the web slope is tan(90° + 0.02 rad), about -50;
         ' the right side uses 90° minus the angle and gets about +50. A zero slope gives a
         ' near-vertical web.
-        pa1 = 2 * Math.Atan(1)
+        pa1 = Math.PI / 2
         pa2 = Math.Atan(Math.Abs(Me.Lefti1))
         WebSlope = Math.Tan(pa1 + pa2 + 0.00000000000000000001)
         ReDim BottomLinePt(2)
@@ -572,7 +572,7 @@ Public Class OutSectionData
         Dim BottomLinePt As Double()
         Dim WebSlope As Double
         StartPt = Me.GetRightWebTopPt()
-        pa1 = 2 * Math.Atan(1)
+        pa1 = Math.PI / 2
         pa2 = Math.Atan(Math.Abs(Me.Righti1))
         WebSlope = Math.Tan(pa1 - pa2 + 0.00000000000000000001)
         ReDim BottomLinePt(2)
