@@ -291,8 +291,6 @@ Public Class OutSectionSite
             .RightSideTransition = A0.RightSideTransition
 
             .TopPtNum = I1
-            .LeftHalfHoleDiameter = A0.LeftHalfHoleDiameter
-            .LeftHalfHoleToSideX = A0.LeftHalfHoleToSideX
             For i As Integer = 0 To I1 - 1
                 .Topi(i) = A0.Topi(i) + (K) * (A1.Topi(i) - A0.Topi(i))
                 .TopXi(i) = A0.TopXi(i) + (K) * (A1.TopXi(i) - A0.TopXi(i))

@@ -261,7 +261,7 @@ Public Class SecOutLine
         Dim Pline As New PLine
         If OutSec.LeftD0 < 0.001 Then Return Nothing
         Pline.PtNum = 4
-        Pline.NewPoint(4)
+        Pline.NewPoint(Pline.PtNum)
         Pline.Pt(0) = New Entity.Point
         Pline.Pt(0).Pt(0) = -OutSec.LeftL
         Pline.Pt(0).Pt(1) = TopLine.GetMidYFromX(Pline.Pt(0).Pt(0))
@@ -302,7 +302,7 @@ Public Class SecOutLine
         Dim Pline As New PLine
         If OutSec.RightD0 < 0.001 Then Return Nothing
         Pline.PtNum = 4
-        Pline.NewPoint(4)
+        Pline.NewPoint(Pline.PtNum)
         Pline.Pt(0) = New Entity.Point
         Pline.Pt(0).Pt(0) = OutSec.RightL
         Pline.Pt(0).Pt(1) = TopLine.GetMidYFromX(Pline.Pt(0).Pt(0))
