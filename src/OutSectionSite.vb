@@ -278,8 +278,8 @@ Public Class OutSectionSite
             .RightsideDx = A0.RightsideDx + (K) * (A1.RightsideDx - A0.RightsideDx)
             .RightsideDy = A0.RightsideDy + (K) * (A1.RightsideDy - A0.RightsideDy)
 
-            ' Hole, side-transition and point-count data are taken from the start section A0 as
-            ' they are, not blended.
+            ' Hole and side-transition data are taken from the start section A0 as they are, not
+            ' blended.
             .LeftHalfHoleDiameter = A0.LeftHalfHoleDiameter
             .LeftHalfHoleToSideX = A0.LeftHalfHoleToSideX
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Web heights, centre distances and transitions of a box section, read from its own web file
+''' Web thicknesses, centre distances and transitions of a box section, read from its own web file
 ''' beside the inner section file.
 ''' </summary>
 Public Class WebData

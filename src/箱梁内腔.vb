@@ -93,7 +93,7 @@ Public Class 箱梁内腔
     End Property
 
     ''' <summary>
-    ''' 取箱梁外截面编号
+    ''' 取箱梁内截面编号
     ''' </summary>
     Public ReadOnly Property InSecID() As String
         Get
